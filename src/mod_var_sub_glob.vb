@@ -111,6 +111,17 @@ Module mod_var_sub_glob
         Dim crit() As Double
     End Structure
 
+    ''' <summary>
+    ''' Indices in resu().crit of the criteria written by calcul_etat_non_circ.
+    ''' </summary>
+    Public Enum enum_crit_non_circ
+        e_wu_sus_gwe1 = 2
+        Flambement_pur = 3
+        res_t_gwe1 = 4
+        delta_d_sus_gwe1 = 5
+        S_V_annul = 21
+    End Enum
+
     Public Structure memo_charges_roulantes
         Dim trafic() As Boolean
         Dim autres_charges As Double
