@@ -3,6 +3,8 @@
 ''' </summary>
 Public Class Frm_accueil
 
+    Private verification_en_cours As Boolean = False
+
     '==================================
     '   GESTION DE LA LICENCE KEY
     '==================================
@@ -11,7 +13,11 @@ Public Class Frm_accueil
         Me.llbl_accueil_condition_utilisation.Parent = picturebox_accueil
 
         '  vérifie la key
+        ' verification_en_cours empêche une nouvelle vérification pendant que la boîte d'activation est ouverte
+        If verification_en_cours Then Exit Sub
+        verification_en_cours = True
         Frm_cle.Verification_cle() 'vérifie si la cle est presente, si elle existe a la validite ou pas
+        verification_en_cours = False
     End Sub
 
     '==================================

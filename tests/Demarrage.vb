@@ -4,8 +4,7 @@ Public Class Demarrage
 
     <Fact>
     Public Sub Accueil_se_construit_avec_ses_ressources()
-        Dim f = ZensaRio.My.MyProject.Forms.Frm_accueil
-        Assert.NotNull(f.picturebox_accueil.Image)
+        Ecran.Executer(Sub() Assert.NotNull(ZensaRio.My.MyProject.Forms.Frm_accueil.picturebox_accueil.Image))
     End Sub
 
 End Class
