@@ -92,6 +92,7 @@ Public Class frm_ajout_produit
         For Each c As Control In val
             'cases dyamiques
             AddHandler c.TextChanged, AddressOf maj_cases_dependantes
+            If TypeOf c Is ComboBox Then AddHandler CType(c, ComboBox).SelectedIndexChanged, AddressOf maj_cases_dependantes
             'changement du séparateur décimal virgule/point automatique
             AddHandler c.TextChanged, AddressOf change_separateur_decimal
         Next
@@ -344,6 +345,7 @@ Public Class frm_ajout_produit
         ' Done before Close, for the same reason as in valider_ajout_produit.
         For Each c As Control In val
             RemoveHandler c.TextChanged, AddressOf maj_cases_dependantes
+            If TypeOf c Is ComboBox Then RemoveHandler CType(c, ComboBox).SelectedIndexChanged, AddressOf maj_cases_dependantes
             RemoveHandler c.TextChanged, AddressOf change_separateur_decimal
         Next
         Me.Close()
@@ -546,6 +548,7 @@ Public Class frm_ajout_produit
 
         For Each c As Control In val
             RemoveHandler c.TextChanged, AddressOf maj_cases_dependantes
+            If TypeOf c Is ComboBox Then RemoveHandler CType(c, ComboBox).SelectedIndexChanged, AddressOf maj_cases_dependantes
             RemoveHandler c.TextChanged, AddressOf change_separateur_decimal
         Next
         Me.Close()
