@@ -101,6 +101,7 @@ Partial Public Class frm_calcul_chemisage_circ
             nud_diam_conduite_ext.Minimum = nud_diam_conduite_int.Value
         Else
             nud_diam_conduite_ext.Enabled = False
+            nud_diam_conduite_ext.Minimum = 100
             ' When dimensions are not known, the outer diameter is approximated as 1.2 times the
             ' inner one, e.g. 500 gives 600.
             nud_diam_conduite_ext.Value = 1.2 * nud_diam_conduite_int.Value

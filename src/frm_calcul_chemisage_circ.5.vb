@@ -56,6 +56,8 @@ Partial Public Class frm_calcul_chemisage_circ
 
         chk_dimensions.Checked = tab_data(compteur)
         compteur = compteur + 1
+        ' The thickness, read 6 items further on, sets the inner diameter's minimum first.
+        nud_epaisseur_produit.Value = tab_data(compteur + 6)
         ' The text is converted to Decimal, and a value outside the control's Minimum and Maximum
         ' throws ArgumentOutOfRangeException.
         nud_diam_conduite_int.Value = tab_data(compteur)
@@ -90,6 +92,7 @@ Partial Public Class frm_calcul_chemisage_circ
 
         compteur = compteur + 1
         roulantes(index_calcul).autres_charges = tab_data(compteur)
+        maj_hauteur_couverture_min_et_declenche_maj_calcul_etat()
 
         compteur = compteur + 1
         chk_sol_dejauge.Checked = tab_data(compteur)
@@ -136,6 +139,7 @@ Partial Public Class frm_calcul_chemisage_circ
         libre(index_calcul).mu_defaut = tab_data(compteur)
         compteur = compteur + 1
         libre(index_calcul).mu = tab_data(compteur)
+        declenche_maj_calcul_etat()
 
     End Sub
 #End Region

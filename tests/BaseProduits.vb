@@ -20,9 +20,8 @@ Public Class BaseProduits
         For Each etape In etapes
             Ecran.Dialogues.Enqueue(etape)
         Next
-        Dim module_calcul = MyProject.Forms.frm_calcul_tubage_circ
-        module_calcul.Show()
-        module_calcul.mnu_choix_produit.PerformClick()
+        Modules.Montrer_seul(MyProject.Forms.frm_calcul_tubage_circ)
+        MyProject.Forms.frm_calcul_tubage_circ.mnu_choix_produit.PerformClick()
     End Sub
 
     <Fact>

@@ -1,0 +1,75 @@
+Imports ZensaRio.My
+Imports ZensaRio.mod_var_sub_glob
+
+''' <summary>Circular lining module (index_calcul 0).</summary>
+Public Class ChemisageCirculaire
+
+    <Fact>
+    Public Sub Le_produit_choisi_donne_un_verdict_qui_suit_les_donnees()
+        Dossier.Produits(0)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                m.rb_etat2.Checked = True
+                Assert.Equal("Le produit convient", m.lbl_resultat.Text)
+                Dim critere = resu(0).crit(6)
+                Assert.InRange(critere, 0.01, 1)
+                m.nud_epaisseur_produit.Value = m.nud_epaisseur_produit.Value * 2
+                Assert.NotEqual(critere, resu(0).crit(6))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Une_etude_sauvegardee_se_recharge_dans_tout_etat_du_formulaire()
+        Dossier.Produits(0)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                m.rb_etat3.Checked = True
+                m.nud_hauteur_couverture.Value = 0.5D
+                Dim verdict = m.lbl_resultat.Text
+                Dim criteres = CType(resu(0).crit.Clone(), Double())
+                Dim fichier = Modules.Sauvegarder(m)
+
+                m.rb_etat2.Checked = True
+                m.nud_epaisseur_produit.Value = 400
+                roulantes(0).trafic(7) = True
+                Modules.Appeler(m, "maj_hauteur_couverture_min_et_declenche_maj_calcul_etat")
+                libre(0).gap_defaut = False
+                libre(0).gap = 3
+                Modules.Appeler(m, "declenche_maj_calcul_etat")
+                Modules.Charger(m, fichier)
+                Assert.Equal(verdict, m.lbl_resultat.Text)
+                Assert.Equal(criteres, resu(0).crit)
+                Assert.Equal(0.5D, m.nud_hauteur_couverture.Minimum)
+
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                m = MyProject.Forms.frm_calcul_chemisage_circ
+                m.Show()
+                Modules.Charger(m, fichier)
+                Assert.Equal(verdict, m.lbl_resultat.Text)
+                Assert.Equal(criteres, resu(0).crit)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Decocher_Dimensions_puis_reduire_le_diametre_interieur()
+        Dossier.Produits(0)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                m.nud_diam_conduite_int.Value = 800
+                m.chk_dimensions.Checked = True
+                m.chk_dimensions.Checked = False
+                m.nud_diam_conduite_int.Value = 500
+                Assert.Equal(600D, m.nud_diam_conduite_ext.Value)
+            End Sub)
+    End Sub
+
+End Class

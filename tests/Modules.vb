@@ -1,0 +1,54 @@
+Imports System.IO
+Imports ZensaRio.My
+Imports ZensaRio.mod_var_sub_glob
+
+''' <summary>Test helper: the steps a user takes in a module, through the program's own menus.</summary>
+Public Module Modules
+
+    ''' <summary>Shows the module alone, as the program does: the other modules are hidden.</summary>
+    Public Sub Montrer_seul(module_calcul As ZensaRio.frm_menus)
+        For Each autre In Application.OpenForms.OfType(Of ZensaRio.frm_menus).Where(Function(f) f IsNot module_calcul).ToList()
+            autre.Hide()
+        Next
+        module_calcul.Show()
+    End Sub
+
+    ''' <summary>Shows the module alone and chooses product 0 of its family through MENU > Bases de données.</summary>
+    Public Sub Choisir_produit(module_calcul As ZensaRio.frm_menus)
+        Ecran.Dialogues.Enqueue(
+            Sub(f)
+                MyProject.Forms.frm_produit.dgv_produit.ClearSelection()
+                MyProject.Forms.frm_produit.dgv_produit.Rows(0).Selected = True
+                MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
+            End Sub)
+        Montrer_seul(module_calcul)
+        module_calcul.mnu_choix_produit.PerformClick()
+    End Sub
+
+    ''' <summary>MENU > Sauvegarder's writing step, into a file of the working folder.</summary>
+    Public Function Sauvegarder(module_calcul As ZensaRio.frm_menus) As String
+        Dim chemin = Path.Combine(Environment.CurrentDirectory, "etude.jdd")
+        Using ecriture As New StreamWriter(chemin)
+            Appeler(module_calcul, "transfere_calcul_vers_fichier", ecriture)
+        End Using
+        Return chemin
+    End Function
+
+    ''' <summary>MENU > Charger's reading step (frm_menus.charger_jeu_de_donnees) once a file is chosen.</summary>
+    Public Sub Charger(module_calcul As ZensaRio.frm_menus, chemin As String)
+        lecture_jdd_en_cours = True
+        Dim lignes = File.ReadAllLines(chemin).Select(Function(l) l.Replace(",", SeparateurDecimal).Replace(".", SeparateurDecimal).Split(";"c)(0)).ToArray()
+        Appeler(module_calcul, "recupere_jeu_de_donnees", New Object() {lignes})
+        lecture_jdd_en_cours = False
+    End Sub
+
+    ''' <summary>Calls a module's Protected Friend routine, as frm_menus does.</summary>
+    Public Sub Appeler(module_calcul As ZensaRio.frm_menus, nom As String, ParamArray arguments() As Object)
+        Try
+            module_calcul.GetType().GetMethod(nom, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(module_calcul, arguments)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+End Module
