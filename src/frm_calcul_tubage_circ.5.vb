@@ -101,6 +101,9 @@ Partial Public Class frm_calcul_tubage_circ
         chk_dimensions.Checked = CBool(tab_data(i))
         i += 1
 
+        ' The grout choice, read further on after the traffic flags, sets the limits of the
+        ' diameter and the ovalisation first.
+        chk_coulis.Checked = CBool(tab_data(i + 14 + roulantes(index_calcul).trafic.GetUpperBound(0)))
         ' CDec and CDbl parse using the current culture, so the decimal separator must match the
         ' one in the saved data. NumericUpDown throws ArgumentOutOfRangeException if the value
         ' lies outside its Minimum..Maximum range.
@@ -142,6 +145,7 @@ Partial Public Class frm_calcul_tubage_circ
         i += 1
         roulantes(index_calcul).autres_charges = CDbl(tab_data(i))
         i += 1
+        maj_hauteur_couverture_min_et_declenche_maj_calcul_etat()
 
         chk_sol_dejauge.Checked = CBool(tab_data(i))
         i += 1
@@ -220,6 +224,7 @@ Partial Public Class frm_calcul_tubage_circ
 
         ' The last field does not advance the counter.
         libre(index_calcul).mu = CDbl(tab_data(i))
+        declenche_maj_calcul_etat()
 
     End Sub
 End Class
