@@ -59,6 +59,9 @@ Partial Public Class frm_calcul_tubage_heli
 
         chk_dimensions.Checked = tab_data(i) ' chk_dimensions.checked
         i = i + 1
+        ' The grout choice, read further on after the traffic flags, sets the limits of the
+        ' diameter and the ovalisation first.
+        chk_coulis.Checked = tab_data(i + 14 + roulantes(index_calcul).trafic.GetUpperBound(0))
         ' NumericUpDown.Value throws ArgumentOutOfRangeException when the saved number lies
         ' outside the control's Minimum and Maximum.
         nud_diam_conduite_int.Value = tab_data(i) ' nud_diam_conduite_int.Value
@@ -98,6 +101,7 @@ Partial Public Class frm_calcul_tubage_heli
         roulantes(index_calcul).nb_voies_ferroviaires = tab_data(i)
         i = i + 1
         roulantes(index_calcul).autres_charges = tab_data(i)
+        maj_hauteur_couverture_min_et_declenche_maj_calcul_etat()
 
 
         '-----------------------------------------------------
@@ -168,6 +172,7 @@ Partial Public Class frm_calcul_tubage_heli
         libre(index_calcul).mu_defaut = tab_data(i)
         i = i + 1
         libre(index_calcul).mu = tab_data(i)
+        declenche_maj_calcul_etat()
 
     End Sub
 End Class
