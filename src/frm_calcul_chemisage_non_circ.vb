@@ -409,6 +409,7 @@ Public Class frm_calcul_chemisage_non_circ
         ' The saved gap is written last, so it wins over the default that maj_mode_libre may have
         ' applied when the state radio buttons were restored.
         libre(index_calcul).gap = tab_data(nb) : nb += 1
+        declenche_maj_calcul_etat()
     End Sub
     Protected Friend Sub rempli_note()
         ' The note has 500 slots, with each section starting at a multiple of 50. The order is:

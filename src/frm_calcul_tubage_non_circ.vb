@@ -583,6 +583,7 @@ Public Class frm_calcul_tubage_non_circ
         libre(index_calcul).gap_defaut = CBool(tab_data(index))
         index = index + 1
         libre(index_calcul).gap = tab_data(index)
+        declenche_maj_calcul_etat()
     End Sub
 #End Region
 #Region "Note de calcul"

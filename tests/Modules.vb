@@ -42,6 +42,19 @@ Public Module Modules
         lecture_jdd_en_cours = False
     End Sub
 
+    ''' <summary>A control of the module found by its name, for the modules that share control names.</summary>
+    Public Function Controle(Of T As Control)(module_calcul As Form, nom As String) As T
+        Return CType(module_calcul.Controls.Find(nom, True)(0), T)
+    End Function
+
+    ''' <summary>Types each value into the module's field of that name, where the field is enabled.</summary>
+    Public Sub Saisir(module_calcul As Form, ParamArray valeurs() As (nom As String, valeur As Decimal))
+        For Each v In valeurs
+            Dim champ = Controle(Of NumericUpDown)(module_calcul, v.nom)
+            If champ.Enabled Then champ.Value = v.valeur
+        Next
+    End Sub
+
     ''' <summary>Calls a module's Protected Friend routine, as frm_menus does.</summary>
     Public Sub Appeler(module_calcul As ZensaRio.frm_menus, nom As String, ParamArray arguments() As Object)
         Try
