@@ -168,9 +168,9 @@ Public Class frm_calcul_hydro
                 txt_type_rehab.Text = "Tubage"
 
                 ' Same value-minus-twice-thickness pattern as the tubage screens. This family
-                ' reads columns 4 and 7, while family 2 reads columns 2 and 5, so these indices
+                ' reads columns 3 and 6, while family 2 reads columns 2 and 4, so these indices
                 ' must follow the row layout of base_produits.
-                nud_diam_ou_peri_new.Value = base_produits(index_famille_produit)(index_produit)(4) - 2 * base_produits(index_famille_produit)(index_produit)(7)
+                nud_diam_ou_peri_new.Value = base_produits(index_famille_produit)(index_produit)(3) - 2 * base_produits(index_famille_produit)(index_produit)(6)
 
             Case 2
 
@@ -181,7 +181,7 @@ Public Class frm_calcul_hydro
 
                 txt_type_rehab.Text = "Tubage"
 
-                nud_diam_ou_peri_new.Value = base_produits(index_famille_produit)(index_produit)(2) - 2 * base_produits(index_famille_produit)(index_produit)(5)
+                nud_diam_ou_peri_new.Value = base_produits(index_famille_produit)(index_produit)(2) - 2 * base_produits(index_famille_produit)(index_produit)(4)
 
             Case 3
 
@@ -809,6 +809,8 @@ Public Class frm_calcul_hydro
     Protected Friend Sub recupere_jeu_de_donnees(ByVal tab_data() As String)
 
         Dim i As Integer = 0
+        ' Marks the data as loaded, so activation_forme_hydro stops overwriting it.
+        index_calcul_memo = 5
 
         txt_societe.Text = tab_data(i) : i = i + 1
 
@@ -994,7 +996,7 @@ Public Class frm_calcul_hydro
         End If
         End With : i = i + 1
 
-        With texte(i) : .type = "corps" : .champ = "- Viscosité (m²/s) :"
+        With texte(i) : .type = "corps" : .champ = "- Viscosité (10^-6 m²/s) :"
             ' Viscosity enters only Colebrook-White.
             If rb_manning.Checked = True Then
                 .val = "sans objet"
@@ -1079,7 +1081,7 @@ Public Class frm_calcul_hydro
             End If
         End With : i = i + 1
 
-        With texte(i) : .type = "corps" : .champ = "- Viscosité (m²/s) :"
+        With texte(i) : .type = "corps" : .champ = "- Viscosité (10^-6 m²/s) :"
             If rb_manning.Checked = True Then
                 .val = "sans objet"
             Else
