@@ -4,6 +4,9 @@ Public Class frm_charges_roulantes
 
     Private Sub frm_charges_roulantes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+        ' Read first: ticking the railway loads below asks the track count, starting from it.
+        nb_voies = roulantes(index_calcul).nb_voies_ferroviaires
+
         For i = 0 To roulantes(index_calcul).trafic.GetUpperBound(0)
 
             chklb_classe_trafic.SetItemChecked(i, roulantes(index_calcul).trafic(i))
@@ -11,8 +14,6 @@ Public Class frm_charges_roulantes
         Next i
 
         txt_autres_charges_roulantes.Text = roulantes(index_calcul).autres_charges
-
-        nb_voies = roulantes(index_calcul).nb_voies_ferroviaires
 
     End Sub
 

@@ -12,6 +12,7 @@ Public Module Ecran
     Private ReadOnly actions As New BlockingCollection(Of Action)
     Private fil As Thread
     Private ReadOnly traitees As New HashSet(Of Form)
+    Private erreur_dialogue As Exception
 
     ''' <summary>Texts of the message boxes answered during the last Executer.</summary>
     Public Messages As New List(Of String)
@@ -32,6 +33,7 @@ Public Module Ecran
         actions.Add(Sub()
                         Messages.Clear()
                         traitees.Clear()
+                        erreur_dialogue = Nothing
                         Reponse = DialogResult.OK
                         Dim minuterie As New System.Windows.Forms.Timer With {.Interval = 50}
                         AddHandler minuterie.Tick, AddressOf Repondre
@@ -42,10 +44,11 @@ Public Module Ecran
                             erreur = ex
                         End Try
                         minuterie.Dispose()
+                        erreur = If(erreur, erreur_dialogue)
                         Dialogues.Clear()
                         fini.Set()
                     End Sub)
-        If Not fini.Wait(TimeSpan.FromSeconds(20)) Then Throw New TimeoutException("l'écran ne répond plus")
+        If Not fini.Wait(TimeSpan.FromSeconds(30)) Then Throw New TimeoutException("l'écran ne répond plus")
         If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
     End Sub
 
@@ -64,21 +67,26 @@ Public Module Ecran
         Next
     End Sub
 
+    ''' <summary>Answers the topmost modal window, once each time it is shown.</summary>
     Private Sub Repondre(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal Then
-                traitees.Remove(f)
-            ElseIf Not traitees.Contains(f) Then
-                traitees.Add(f)
-                If f.GetType().Name = "MessageBoxForm" Then
-                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                    f.DialogResult = Reponse
-                ElseIf Dialogues.Count > 0 Then
-                    Dim suite = Dialogues.Dequeue()
-                    f.BeginInvoke(Sub() suite(f))
-                End If
-            End If
-        Next
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
+        If f Is Nothing OrElse traitees.Contains(f) Then Exit Sub
+        traitees.Add(f)
+        AddHandler f.VisibleChanged, Sub() If Not f.Visible Then traitees.Remove(f)
+        If f.GetType().Name = "MessageBoxForm" Then
+            Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+            f.DialogResult = Reponse
+        ElseIf Dialogues.Count > 0 Then
+            Dim suite = Dialogues.Dequeue()
+            f.BeginInvoke(Sub()
+                              Try
+                                  suite(f)
+                              Catch ex As Exception
+                                  erreur_dialogue = If(erreur_dialogue, ex)
+                                  f.Close()
+                              End Try
+                          End Sub)
+        End If
     End Sub
 
 End Module
