@@ -47,4 +47,104 @@ Public Class FenetresCommunes
         Assert.Equal({"La saisie est incorrecte. La saisie pour ""Autres charges roulantes"" doit être une valeur numérique positive ou nulle"}, Ecran.Messages)
     End Sub
 
+    <Fact>
+    Public Sub Le_detail_montre_les_criteres_du_module_en_orange_s_ils_echouent_et_se_met_a_jour()
+        Dossier.Produits(0)
+        Dim textes As New List(Of String)
+        Dim orange As New List(Of Boolean)
+        Dim attendus As New List(Of String)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                m.rb_etat2.Checked = True
+                For Each epaisseur In {3D, 30D}
+                    m.nud_epaisseur_produit.Value = epaisseur
+                    attendus.Add(Format(resu(0).crit(2), "0.00"))
+                    Dim en_echec = resu(0).pb(2)
+                    Ecran.Dialogues.Enqueue(
+                        Sub(f)
+                            textes.Add(MyProject.Forms.frm_detail.txt_nappe_elu_contrainte.Text)
+                            orange.Add(MyProject.Forms.frm_detail.txt_nappe_elu_contrainte.BackColor = color_fond_pb)
+                            MyProject.Forms.frm_detail.btn_ok.PerformClick()
+                        End Sub)
+                    m.btn_details_calculs.PerformClick()
+                    Assert.Equal(en_echec, orange.Last())
+                Next
+            End Sub)
+        Assert.Equal(attendus, textes)
+        Assert.NotEqual(textes(0), textes(1))
+    End Sub
+
+    <Fact>
+    Public Sub Le_mode_libre_change_l_ecart_puis_les_valeurs_par_defaut_rendent_le_resultat()
+        Dossier.Produits(0)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                m.rb_etat2.Checked = True
+                Dim criteres = CType(resu(0).crit.Clone(), Double())
+                Ecran.Dialogues.Enqueue(
+                    Sub(f)
+                        Dim libre_form = MyProject.Forms.frm_libre
+                        libre_form.chk_libre_gap.Checked = False
+                        libre_form.nud_libre_gap.Value = 3
+                        libre_form.btn_libre_ok.PerformClick()
+                    End Sub)
+                m.mnu_mode_libre.PerformClick()
+                Assert.False(libre(0).gap_defaut)
+                Assert.Equal(3.0, libre(0).gap)
+                Assert.NotEqual(criteres, resu(0).crit)
+                Ecran.Dialogues.Enqueue(
+                    Sub(f)
+                        MyProject.Forms.frm_libre.chk_libre_gap.Checked = True
+                        MyProject.Forms.frm_libre.btn_libre_ok.PerformClick()
+                    End Sub)
+                m.mnu_mode_libre.PerformClick()
+                Assert.Equal(criteres, resu(0).crit)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Le_menu_MODULES_montre_chaque_module_avec_son_index()
+        Dossier.Produits(0)
+        Ecran.Executer(
+            Sub()
+                Dim courant As ZensaRio.frm_menus = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Montrer_seul(courant)
+                For Each index In {1, 2, 3, 4, 0, 5}
+                    Dim entrees = {courant.mnu_calcul_chem_circ, courant.mnu_calcul_tub_circ, courant.mnu_calcul_tub_heli,
+                                   courant.mnu_calcul_tub_non_circ, courant.mnu_calcul_chem_non_circ, courant.mnu_calcul_hydro}
+                    entrees(index).PerformClick()
+                    Assert.Equal(index, index_calcul)
+                    Dim visibles = Application.OpenForms.OfType(Of ZensaRio.frm_menus).Where(Function(f) f.Visible).ToList()
+                    courant = Assert.Single(visibles)
+                Next
+                Assert.IsType(Of ZensaRio.frm_calcul_hydro)(courant)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Une_saisie_negative_est_signalee_en_entrant_dans_le_menu_et_en_quittant_le_champ()
+        Dossier.Produits(1)
+        Ecran.Executer(
+            Sub()
+                MyProject.Forms.frm_calcul_tubage_circ = Nothing
+                Dim m = MyProject.Forms.frm_calcul_tubage_circ
+                Modules.Choisir_produit(m)
+                m.txt_charges_permanentes.Text = "-1"
+                Modules.Appeler(m, "alerte_valeurs")
+                Assert.Same(m.txt_charges_permanentes, m.ActiveControl)
+                m.txt_k2_sol.Text = "abc"
+                ' The first focus loss after the menu's alert is not checked again.
+                Modules.Appeler(m, "alerte_valeurs_positives", m.txt_k2_sol, EventArgs.Empty)
+                Modules.Appeler(m, "alerte_valeurs_positives", m.txt_k2_sol, EventArgs.Empty)
+            End Sub)
+        Assert.Equal({"La saisie est incorrecte. La saisie pour ""charges_permanentes"" doit être une valeur numérique positive ou nulle",
+                      "La saisie est incorrecte. La saisie pour ""k2_sol"" doit être une valeur numérique positive ou nulle"}, Ecran.Messages)
+    End Sub
+
 End Class
