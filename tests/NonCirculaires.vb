@@ -4,7 +4,7 @@ Imports ZensaRio.mod_var_sub_glob
 ''' <summary>Non-circular slip-lining (index_calcul 3) and lining (index_calcul 4) modules.</summary>
 Public Class NonCirculaires
 
-    Private Shared Function Module_seul(index As Integer) As ZensaRio.frm_menus
+    Friend Shared Function Module_seul(index As Integer) As ZensaRio.frm_menus
         Dossier.Produits(index)
         If index = 3 Then
             MyProject.Forms.frm_calcul_tubage_non_circ = Nothing
@@ -15,7 +15,7 @@ Public Class NonCirculaires
     End Function
 
     ''' <summary>An egg-shaped section 1000 mm wide and 1500 mm high, lined with 10 mm.</summary>
-    Private Shared Sub Dimensions(m As Form)
+    Friend Shared Sub Dimensions(m As Form)
         Modules.Saisir(m, ("nud_largeur", 1000D), ("nud_hauteur", 1500D), ("nud_perimetre", 4000D),
                        ("nud_rayon_courbure_piedroits", 1500D), ("nud_rayon_voute", 500D), ("nud_rayon_radier_piedroit", 250D),
                        ("nud_hauteur_piedroits", 1000D), ("nud_epaisseur_produit", 10D), ("nud_fleche_admissible", 20D))

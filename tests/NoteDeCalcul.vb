@@ -1,0 +1,88 @@
+Imports System.Drawing.Printing
+Imports ZensaRio.My
+Imports ZensaRio.mod_var_sub_glob
+
+''' <summary>The calculation note (MENU > Imprimer) of each module.</summary>
+Public Class NoteDeCalcul
+
+    ''' <summary>Opens module index with a product (or pipe dimensions) that give a verdict.</summary>
+    Private Shared Function Module_avec_verdict(index As Integer) As ZensaRio.frm_menus
+        Dim m As ZensaRio.frm_menus
+        Select Case index
+            Case 0
+                Dossier.Produits(0)
+                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
+                m = MyProject.Forms.frm_calcul_chemisage_circ
+                Modules.Choisir_produit(m)
+                MyProject.Forms.frm_calcul_chemisage_circ.rb_etat2.Checked = True
+            Case 1, 2
+                Dossier.Produits(index)
+                If index = 1 Then MyProject.Forms.frm_calcul_tubage_circ = Nothing Else MyProject.Forms.frm_calcul_tubage_heli = Nothing
+                m = If(index = 1, CType(MyProject.Forms.frm_calcul_tubage_circ, ZensaRio.frm_menus), MyProject.Forms.frm_calcul_tubage_heli)
+                Modules.Choisir_produit(m)
+                Modules.Controle(Of CheckBox)(m, "chk_coulis").Checked = False
+                Modules.Controle(Of RadioButton)(m, "rb_etat3").Checked = True
+            Case 3, 4
+                m = NonCirculaires.Module_seul(index)
+                Modules.Choisir_produit(m)
+                NonCirculaires.Dimensions(m)
+            Case Else
+                Dossier.Produits(5)
+                MyProject.Forms.frm_calcul_hydro = Nothing
+                m = MyProject.Forms.frm_calcul_hydro
+                Modules.Montrer_seul(m)
+                MyProject.Forms.frm_calcul_hydro.txt_type_rehab.Text = "Tubage"
+                MyProject.Forms.frm_calcul_hydro.nud_diam_ou_peri_old.Value = 500
+                MyProject.Forms.frm_calcul_hydro.nud_diam_ou_peri_new.Value = 440
+        End Select
+        Return m
+    End Function
+
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    <InlineData(2)>
+    <InlineData(3)>
+    <InlineData(4)>
+    <InlineData(5)>
+    Public Sub La_note_tient_sur_une_page_avec_le_produit_et_la_conclusion(index As Integer)
+        Ecran.Executer(
+            Sub()
+                Dim m = Module_avec_verdict(index)
+                Dim apercu_ouvert As Boolean
+                Ecran.Dialogues.Enqueue(
+                    Sub(f)
+                        apercu_ouvert = TypeOf f Is PrintPreviewDialog
+                        f.Close()
+                    End Sub)
+                m.mnu_imprimer.PerformClick()
+                Assert.True(apercu_ouvert)
+
+                Modules.Appeler(m, "rempli_note")
+                Dim textes = texte.Select(Function(t) t.champ & " " & t.val).ToList()
+                Dim produit = Modules.Controle(Of TextBox)(m, If(index = 5, "txt_type_rehab", "txt_nom_produit")).Text
+                Assert.True(textes.Any(Function(t) t.Contains(produit)), produit)
+                Dim resultat = Modules.Controle(Of Control)(m, If(index = 5, "txt_debit_new", "lbl_resultat")).Text
+                Assert.True(textes.Any(Function(t) t.Contains(resultat)), resultat)
+
+                Dim note = CType(GetType(ZensaRio.frm_menus).GetField("note", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), PrintDocument)
+                Dim controleur As New PreviewPrintController
+                note.PrintController = controleur
+                note.Print()
+                Assert.Single(controleur.GetPreviewPageInfo())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub En_mode_libre_un_avertissement_remplace_l_apercu()
+        Ecran.Executer(
+            Sub()
+                Dim m = Module_avec_verdict(0)
+                libre(0).gap_defaut = False
+                m.mnu_imprimer.PerformClick()
+            End Sub)
+        Assert.Single(Ecran.Messages)
+        Assert.StartsWith("Il n'est pas possible d'éditer la note de calcul en mode libre", Ecran.Messages(0))
+    End Sub
+
+End Class
