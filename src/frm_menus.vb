@@ -97,13 +97,13 @@ Partial Public Class frm_menus
     Private Sub impression() Handles btn_impression.Click
         Dim dialogue_impression As New PrintDialog
         ' StandardPrintController prints without the progress dialog. It is set on the shared
-        ' document, so it also applies to every later Print call, including the one after the
-        ' preview.
+        ' document once the dialog is closed, since the open preview sets its own controller on the
+        ' document while it redraws, and it also applies to every later Print call, including the
+        ' one after the preview.
         Dim style_curseur_btn_impression As New System.Drawing.Printing.StandardPrintController
         dialogue_impression.Document = note
-        note.PrintController = style_curseur_btn_impression
         If dialogue_impression.ShowDialog() = DialogResult.OK Then
-
+            note.PrintController = style_curseur_btn_impression
             note.Print()
         End If
     End Sub

@@ -85,4 +85,28 @@ Public Class NoteDeCalcul
         Assert.StartsWith("Il n'est pas possible d'éditer la note de calcul en mode libre", Ecran.Messages(0))
     End Sub
 
+    <Fact>
+    Public Sub Le_bouton_imprimante_de_l_apercu_imprime_la_note_sur_l_imprimante()
+        Dim apercus As New List(Of Boolean)
+        Ecran.Executer(
+            Sub()
+                Dim m = Module_avec_verdict(0)
+                Dim note = CType(GetType(ZensaRio.frm_menus).GetField("note", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), PrintDocument)
+                AddHandler note.BeginPrint, Sub(s, e) apercus.Add(note.PrintController.IsPreview)
+                Ecran.Dialogues.Enqueue(
+                    Sub(apercu)
+                        m.btn_impression.PerformClick()
+                        apercu.Close()
+                    End Sub)
+                Ecran.Dialogues.Enqueue(
+                    Sub(dialogue)
+                        Dim boutons = dialogue.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Concat({c})).OfType(Of Button)
+                        boutons.First(Function(b) b.Text = "OK").PerformClick()
+                    End Sub)
+                m.mnu_imprimer.PerformClick()
+            End Sub)
+        Assert.True(apercus.First())
+        Assert.False(apercus.Last())
+    End Sub
+
 End Class
