@@ -6,11 +6,9 @@ Public Class ChemisageCirculaire
 
     <Fact>
     Public Sub Le_produit_choisi_donne_un_verdict_qui_suit_les_donnees()
-        Dossier.Produits(0)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Dim m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
                 Modules.Choisir_produit(m)
                 m.rb_etat2.Checked = True
                 Assert.Equal("Le produit convient", m.lbl_resultat.Text)
@@ -23,11 +21,9 @@ Public Class ChemisageCirculaire
 
     <Fact>
     Public Sub Une_etude_sauvegardee_se_recharge_dans_tout_etat_du_formulaire()
-        Dossier.Produits(0)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Dim m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
                 Modules.Choisir_produit(m)
                 m.rb_etat3.Checked = True
                 m.nud_hauteur_couverture.Value = 0.5D
@@ -47,9 +43,8 @@ Public Class ChemisageCirculaire
                 Assert.Equal(criteres, resu(0).crit)
                 Assert.Equal(0.5D, m.nud_hauteur_couverture.Minimum)
 
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                m = MyProject.Forms.frm_calcul_chemisage_circ
-                m.Show()
+                m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
+                Modules.Montrer_seul(m)
                 Modules.Charger(m, fichier)
                 Assert.Equal(verdict, m.lbl_resultat.Text)
                 Assert.Equal(criteres, resu(0).crit)
@@ -58,11 +53,9 @@ Public Class ChemisageCirculaire
 
     <Fact>
     Public Sub Decocher_Dimensions_puis_reduire_le_diametre_interieur()
-        Dossier.Produits(0)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Dim m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
                 Modules.Choisir_produit(m)
                 m.nud_diam_conduite_int.Value = 800
                 m.chk_dimensions.Checked = True

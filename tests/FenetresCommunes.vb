@@ -13,12 +13,10 @@ Public Class FenetresCommunes
 
     <Fact>
     Public Sub Charges_roulantes_ferroviaires_refusent_une_autre_charge_negative_et_gardent_le_nombre_de_voies_saisi()
-        Dossier.Produits(1)
         Dim nombres_proposes As New List(Of String)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_tubage_circ
+                Dim m = CType(Modules.Nouveau(1), ZensaRio.frm_calcul_tubage_circ)
                 Modules.Choisir_produit(m)
                 m.rb_etat2.Checked = True
                 m.nud_hauteur_couverture.Value = 0.5D
@@ -49,14 +47,12 @@ Public Class FenetresCommunes
 
     <Fact>
     Public Sub Le_detail_montre_les_criteres_du_module_en_orange_s_ils_echouent_et_se_met_a_jour()
-        Dossier.Produits(0)
         Dim textes As New List(Of String)
         Dim orange As New List(Of Boolean)
         Dim attendus As New List(Of String)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Dim m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
                 Modules.Choisir_produit(m)
                 m.rb_etat2.Checked = True
                 For Each epaisseur In {3D, 30D}
@@ -79,11 +75,9 @@ Public Class FenetresCommunes
 
     <Fact>
     Public Sub Le_mode_libre_change_l_ecart_puis_les_valeurs_par_defaut_rendent_le_resultat()
-        Dossier.Produits(0)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_chemisage_circ
+                Dim m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
                 Modules.Choisir_produit(m)
                 m.rb_etat2.Checked = True
                 Dim criteres = CType(resu(0).crit.Clone(), Double())
@@ -129,11 +123,9 @@ Public Class FenetresCommunes
 
     <Fact>
     Public Sub Une_saisie_negative_est_signalee_en_entrant_dans_le_menu_et_en_quittant_le_champ()
-        Dossier.Produits(1)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_tubage_circ
+                Dim m = CType(Modules.Nouveau(1), ZensaRio.frm_calcul_tubage_circ)
                 Modules.Choisir_produit(m)
                 m.txt_charges_permanentes.Text = "-1"
                 Modules.Appeler(m, "alerte_valeurs")

@@ -5,9 +5,7 @@ Imports ZensaRio.mod_var_sub_glob
 Public Class Hydraulique
 
     Private Shared Function Module_hydro() As ZensaRio.frm_calcul_hydro
-        Dossier.Produits(5)
-        MyProject.Forms.frm_calcul_hydro = Nothing
-        Dim m = MyProject.Forms.frm_calcul_hydro
+        Dim m = CType(Modules.Nouveau(5), ZensaRio.frm_calcul_hydro)
         Modules.Montrer_seul(m)
         Return m
     End Function
@@ -65,9 +63,7 @@ Public Class Hydraulique
                 Dim debit = m.txt_debit_new.Text
                 Dim fichier = Modules.Sauvegarder(m)
 
-                Dossier.Produits(1)
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                Dim tubage = MyProject.Forms.frm_calcul_tubage_circ
+                Dim tubage = CType(Modules.Nouveau(1), ZensaRio.frm_calcul_tubage_circ)
                 Modules.Montrer_seul(tubage)
                 tubage.txt_diam_produit_ext.Text = "abc"
                 tubage.mnu_calcul_hydro.PerformClick()

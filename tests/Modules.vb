@@ -5,6 +5,36 @@ Imports ZensaRio.mod_var_sub_glob
 ''' <summary>Test helper: the steps a user takes in a module, through the program's own menus.</summary>
 Public Module Modules
 
+    ''' <summary>
+    ''' A new form of module index_calcul, the working folder holding one product per family
+    ''' (Dossier.Produits); the form is not shown yet.
+    ''' </summary>
+    Public Function Nouveau(index As Integer) As ZensaRio.frm_menus
+        Dossier.Produits(index)
+        With MyProject.Forms
+            Select Case index
+                Case 0
+                    .frm_calcul_chemisage_circ = Nothing
+                    Return .frm_calcul_chemisage_circ
+                Case 1
+                    .frm_calcul_tubage_circ = Nothing
+                    Return .frm_calcul_tubage_circ
+                Case 2
+                    .frm_calcul_tubage_heli = Nothing
+                    Return .frm_calcul_tubage_heli
+                Case 3
+                    .frm_calcul_tubage_non_circ = Nothing
+                    Return .frm_calcul_tubage_non_circ
+                Case 4
+                    .frm_calcul_chemisage_non_circ = Nothing
+                    Return .frm_calcul_chemisage_non_circ
+                Case Else
+                    .frm_calcul_hydro = Nothing
+                    Return .frm_calcul_hydro
+            End Select
+        End With
+    End Function
+
     ''' <summary>Shows the module alone, as the program does: the other modules are hidden.</summary>
     Public Sub Montrer_seul(module_calcul As ZensaRio.frm_menus)
         For Each autre In Application.OpenForms.OfType(Of ZensaRio.frm_menus).Where(Function(f) f IsNot module_calcul).ToList()

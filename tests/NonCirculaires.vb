@@ -4,16 +4,6 @@ Imports ZensaRio.mod_var_sub_glob
 ''' <summary>Non-circular slip-lining (index_calcul 3) and lining (index_calcul 4) modules.</summary>
 Public Class NonCirculaires
 
-    Friend Shared Function Module_seul(index As Integer) As ZensaRio.frm_menus
-        Dossier.Produits(index)
-        If index = 3 Then
-            MyProject.Forms.frm_calcul_tubage_non_circ = Nothing
-            Return MyProject.Forms.frm_calcul_tubage_non_circ
-        End If
-        MyProject.Forms.frm_calcul_chemisage_non_circ = Nothing
-        Return MyProject.Forms.frm_calcul_chemisage_non_circ
-    End Function
-
     ''' <summary>An egg-shaped section 1000 mm wide and 1500 mm high, lined with 10 mm.</summary>
     Friend Shared Sub Dimensions(m As Form)
         Modules.Saisir(m, ("nud_largeur", 1000D), ("nud_hauteur", 1500D), ("nud_perimetre", 4000D),
@@ -27,7 +17,7 @@ Public Class NonCirculaires
     Public Sub Chaque_profil_et_geometrie_donne_un_verdict(index As Integer)
         Ecran.Executer(
             Sub()
-                Dim m = Module_seul(index)
+                Dim m = Modules.Nouveau(index)
                 Modules.Choisir_produit(m)
                 Dim resultats As New List(Of Double())
                 For Each profil In {"rb_critique", "rb_sous_critique"}
@@ -53,7 +43,7 @@ Public Class NonCirculaires
     Public Sub Une_etude_sauvegardee_se_recharge_avec_son_ecart(index As Integer)
         Ecran.Executer(
             Sub()
-                Dim m = Module_seul(index)
+                Dim m = Modules.Nouveau(index)
                 Modules.Choisir_produit(m)
                 Dimensions(m)
                 libre(index).gap_defaut = False
@@ -63,8 +53,7 @@ Public Class NonCirculaires
                 Dim criteres = CType(resu(index).crit.Clone(), Double())
                 Dim fichier = Modules.Sauvegarder(m)
 
-                lit_ressources()
-                m = Module_seul(index)
+                m = Modules.Nouveau(index)
                 Modules.Montrer_seul(m)
                 Modules.Charger(m, fichier)
                 Assert.Equal(verdict, Modules.Controle(Of Label)(m, "lbl_resultat").Text)
@@ -78,7 +67,7 @@ Public Class NonCirculaires
     Public Sub Un_rayon_d_angle_trop_grand_pour_le_dalot_est_refuse(index As Integer)
         Ecran.Executer(
             Sub()
-                Dim m = Module_seul(index)
+                Dim m = Modules.Nouveau(index)
                 Modules.Choisir_produit(m)
                 Modules.Controle(Of RadioButton)(m, "rb_sous_critique").Checked = True
                 Modules.Controle(Of ComboBox)(m, "cbo_geom").SelectedIndex = 2

@@ -7,33 +7,22 @@ Public Class NoteDeCalcul
 
     ''' <summary>Opens module index with a product (or pipe dimensions) that give a verdict.</summary>
     Private Shared Function Module_avec_verdict(index As Integer) As ZensaRio.frm_menus
-        Dim m As ZensaRio.frm_menus
+        Dim m = Modules.Nouveau(index)
+        If index = 5 Then
+            Modules.Montrer_seul(m)
+            Modules.Controle(Of TextBox)(m, "txt_type_rehab").Text = "Tubage"
+            Modules.Saisir(m, ("nud_diam_ou_peri_old", 500D), ("nud_diam_ou_peri_new", 440D))
+            Return m
+        End If
+        Modules.Choisir_produit(m)
         Select Case index
             Case 0
-                Dossier.Produits(0)
-                MyProject.Forms.frm_calcul_chemisage_circ = Nothing
-                m = MyProject.Forms.frm_calcul_chemisage_circ
-                Modules.Choisir_produit(m)
-                MyProject.Forms.frm_calcul_chemisage_circ.rb_etat2.Checked = True
+                Modules.Controle(Of RadioButton)(m, "rb_etat2").Checked = True
             Case 1, 2
-                Dossier.Produits(index)
-                If index = 1 Then MyProject.Forms.frm_calcul_tubage_circ = Nothing Else MyProject.Forms.frm_calcul_tubage_heli = Nothing
-                m = If(index = 1, CType(MyProject.Forms.frm_calcul_tubage_circ, ZensaRio.frm_menus), MyProject.Forms.frm_calcul_tubage_heli)
-                Modules.Choisir_produit(m)
                 Modules.Controle(Of CheckBox)(m, "chk_coulis").Checked = False
                 Modules.Controle(Of RadioButton)(m, "rb_etat3").Checked = True
-            Case 3, 4
-                m = NonCirculaires.Module_seul(index)
-                Modules.Choisir_produit(m)
-                NonCirculaires.Dimensions(m)
             Case Else
-                Dossier.Produits(5)
-                MyProject.Forms.frm_calcul_hydro = Nothing
-                m = MyProject.Forms.frm_calcul_hydro
-                Modules.Montrer_seul(m)
-                MyProject.Forms.frm_calcul_hydro.txt_type_rehab.Text = "Tubage"
-                MyProject.Forms.frm_calcul_hydro.nud_diam_ou_peri_old.Value = 500
-                MyProject.Forms.frm_calcul_hydro.nud_diam_ou_peri_new.Value = 440
+                NonCirculaires.Dimensions(m)
         End Select
         Return m
     End Function

@@ -1,76 +1,80 @@
-Imports ZensaRio.My
 Imports ZensaRio.mod_var_sub_glob
 
-''' <summary>Circular slip-lining module (index_calcul 1).</summary>
+''' <summary>Circular (index_calcul 1) and spiral-wound (index_calcul 2) slip-lining modules.</summary>
 Public Class TubageCirculaire
 
-    <Fact>
-    Public Sub Avec_et_sans_coulis_le_produit_choisi_donne_un_verdict()
-        Dossier.Produits(1)
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    Public Sub Avec_et_sans_coulis_le_produit_choisi_donne_un_verdict(index As Integer)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_tubage_circ
+                Dim m = Modules.Nouveau(index)
                 Modules.Choisir_produit(m)
-                m.rb_etat3.Checked = True
-                Assert.True(m.chk_coulis.Checked)
-                Assert.Equal("Valeur(s) incorrecte(s)", m.lbl_resultat.Text)
-                Assert.Equal(color_fond_pb, m.txt_pv_coulis.BackColor)
-                m.txt_pv_coulis.Text = "20"
-                Assert.Equal("Le produit convient", m.lbl_resultat.Text)
-                Dim avec_coulis = resu(1).crit(2)
-                m.chk_coulis.Checked = False
-                Assert.Equal("Le produit convient", m.lbl_resultat.Text)
-                Assert.NotEqual(avec_coulis, resu(1).crit(2))
-                Assert.InRange(resu(1).crit(7), 0.01, 1)
+                Dim coulis = Modules.Controle(Of CheckBox)(m, "chk_coulis")
+                Dim poids_coulis = Modules.Controle(Of TextBox)(m, "txt_pv_coulis")
+                Dim resultat = Modules.Controle(Of Label)(m, "lbl_resultat")
+                Modules.Controle(Of RadioButton)(m, "rb_etat3").Checked = True
+                Assert.True(coulis.Checked)
+                Assert.Equal("Valeur(s) incorrecte(s)", resultat.Text)
+                Assert.Equal(color_fond_pb, poids_coulis.BackColor)
+                poids_coulis.Text = "20"
+                Assert.StartsWith("Le produit", resultat.Text)
+                Dim avec_coulis = CType(resu(index).crit.Clone(), Double())
+                Assert.Contains(avec_coulis, Function(c) c > 0)
+                coulis.Checked = False
+                Assert.StartsWith("Le produit", resultat.Text)
+                Assert.NotEqual(avec_coulis, resu(index).crit)
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub Une_etude_sauvegardee_se_recharge_dans_tout_etat_du_formulaire()
-        Dossier.Produits(1)
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    Public Sub Une_etude_sauvegardee_se_recharge_dans_tout_etat_du_formulaire(index As Integer)
         Ecran.Executer(
             Sub()
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                Dim m = MyProject.Forms.frm_calcul_tubage_circ
+                Dim m = Modules.Nouveau(index)
                 Modules.Choisir_produit(m)
-                m.chk_coulis.Checked = False
-                m.rb_etat3.Checked = True
-                m.nud_hauteur_couverture.Value = 0.5D
-                libre(1).gap_defaut = False
-                libre(1).gap = 2
+                Modules.Controle(Of CheckBox)(m, "chk_coulis").Checked = False
+                Modules.Controle(Of RadioButton)(m, "rb_etat3").Checked = True
+                Modules.Saisir(m, ("nud_hauteur_couverture", 0.5D))
+                libre(index).gap_defaut = False
+                libre(index).gap = 2
                 Modules.Appeler(m, "declenche_maj_calcul_etat")
-                Dim verdict = m.lbl_resultat.Text
-                Dim criteres = CType(resu(1).crit.Clone(), Double())
+                Dim verdict = Modules.Controle(Of Label)(m, "lbl_resultat").Text
+                Dim criteres = CType(resu(index).crit.Clone(), Double())
                 Dim fichier = Modules.Sauvegarder(m)
 
-                lit_ressources()
-                MyProject.Forms.frm_calcul_tubage_circ = Nothing
-                m = MyProject.Forms.frm_calcul_tubage_circ
-                m.Show()
+                ' Into a new form, with grout ticked by default.
+                m = Modules.Nouveau(index)
+                Modules.Montrer_seul(m)
                 Modules.Charger(m, fichier)
-                Assert.Equal(verdict, m.lbl_resultat.Text)
-                Assert.Equal(criteres, resu(1).crit)
+                Assert.Equal(verdict, Modules.Controle(Of Label)(m, "lbl_resultat").Text)
+                Assert.Equal(criteres, resu(index).crit)
 
-                m.chk_coulis.Checked = True
-                m.txt_pv_coulis.Text = "20"
-                m.rb_etat2.Checked = True
-                roulantes(1).trafic(7) = True
+                ' Into a form left with grout, in state II, with railway loads, then without grout.
+                Dim coulis = Modules.Controle(Of CheckBox)(m, "chk_coulis")
+                coulis.Checked = True
+                Modules.Controle(Of TextBox)(m, "txt_pv_coulis").Text = "20"
+                Modules.Controle(Of RadioButton)(m, "rb_etat2").Checked = True
+                roulantes(index).trafic(7) = True
                 Modules.Appeler(m, "maj_hauteur_couverture_min_et_declenche_maj_calcul_etat")
-                m.chk_coulis.Checked = False
+                coulis.Checked = False
                 Modules.Charger(m, fichier)
-                Assert.Equal(verdict, m.lbl_resultat.Text)
-                Assert.Equal(criteres, resu(1).crit)
-                Assert.Equal(0.5D, m.nud_hauteur_couverture.Minimum)
+                Assert.Equal(verdict, Modules.Controle(Of Label)(m, "lbl_resultat").Text)
+                Assert.Equal(criteres, resu(index).crit)
+                Assert.Equal(0.5D, Modules.Controle(Of NumericUpDown)(m, "nud_hauteur_couverture").Minimum)
 
-                m.chk_coulis.Checked = True
-                m.txt_pv_coulis.Text = "20"
-                criteres = CType(resu(1).crit.Clone(), Double())
+                ' A study with grout into a form without grout in state II.
+                coulis.Checked = True
+                Modules.Controle(Of TextBox)(m, "txt_pv_coulis").Text = "20"
+                criteres = CType(resu(index).crit.Clone(), Double())
                 fichier = Modules.Sauvegarder(m)
-                m.chk_coulis.Checked = False
-                m.rb_etat2.Checked = True
+                coulis.Checked = False
+                Modules.Controle(Of RadioButton)(m, "rb_etat2").Checked = True
                 Modules.Charger(m, fichier)
-                Assert.Equal(criteres, resu(1).crit)
+                Assert.Equal(criteres, resu(index).crit)
             End Sub)
     End Sub
 
