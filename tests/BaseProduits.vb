@@ -5,12 +5,6 @@ Imports ZensaRio.mod_var_sub_glob
 ''' <summary>The product database: frm_produit and frm_ajout_produit opened from a module's menu.</summary>
 Public Class BaseProduits
 
-    Private Shared Sub Selectionner(ligne As Integer)
-        Dim grille = MyProject.Forms.frm_produit.dgv_produit
-        grille.ClearSelection()
-        grille.Rows(ligne).Selected = True
-    End Sub
-
     Private Shared Function Noms() As List(Of String)
         Return base_produits(1).Select(Function(p) p(0)).ToList()
     End Function
@@ -62,13 +56,13 @@ Public Class BaseProduits
                 Ecran.Reponse = DialogResult.Yes
                 Ouvrir_base(
                     Sub(f)
-                        Selectionner(0)
+                        Modules.Selectionner(0)
                         MyProject.Forms.frm_produit.btn_copier_produit.PerformClick()
-                        Selectionner(0)
+                        Modules.Selectionner(0)
                         MyProject.Forms.frm_produit.btn_modifier_produit.PerformClick()
-                        Selectionner(1)
+                        Modules.Selectionner(1)
                         MyProject.Forms.frm_produit.btn_copier_produit.PerformClick()
-                        Selectionner(2)
+                        Modules.Selectionner(2)
                         MyProject.Forms.frm_produit.btn_supprimer_produit.PerformClick()
                         MyProject.Forms.frm_produit.btn_produit_annuler.PerformClick()
                     End Sub,
@@ -91,11 +85,7 @@ Public Class BaseProduits
         Dossier.Produits(1)
         Ecran.Executer(
             Sub()
-                Ouvrir_base(
-                    Sub(f)
-                        Selectionner(0)
-                        MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
-                    End Sub)
+                Ouvrir_base(AddressOf Modules.Valider_premier_produit)
                 Dim module_calcul = MyProject.Forms.frm_calcul_tubage_circ
                 Assert.Equal("PE_500_30", module_calcul.txt_nom_produit.Text)
                 Assert.Equal("500", module_calcul.txt_diam_produit_ext.Text)

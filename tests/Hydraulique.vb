@@ -43,11 +43,7 @@ Public Class Hydraulique
         Ecran.Executer(
             Sub()
                 Dim m = Module_hydro()
-                Ecran.Dialogues.Enqueue(
-                    Sub(f)
-                        MyProject.Forms.frm_produit.dgv_produit.Rows(0).Selected = True
-                        MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
-                    End Sub)
+                Ecran.Dialogues.Enqueue(AddressOf Modules.Valider_premier_produit)
                 If famille = 1 Then m.mnu_tub_circ.PerformClick() Else m.mnu_tub_heli.PerformClick()
                 Assert.Equal(CDec(diametre), m.nud_diam_ou_peri_new.Value)
             End Sub)

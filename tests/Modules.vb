@@ -43,14 +43,22 @@ Public Module Modules
         module_calcul.Show()
     End Sub
 
+    ''' <summary>In frm_produit, selects the product of that row of the grid.</summary>
+    Public Sub Selectionner(ligne As Integer)
+        Dim grille = MyProject.Forms.frm_produit.dgv_produit
+        grille.ClearSelection()
+        grille.Rows(ligne).Selected = True
+    End Sub
+
+    ''' <summary>The step in frm_produit that chooses product 0 and closes it with Valider.</summary>
+    Public Sub Valider_premier_produit(produits As Form)
+        Selectionner(0)
+        MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
+    End Sub
+
     ''' <summary>Shows the module alone and chooses product 0 of its family through MENU > Bases de données.</summary>
     Public Sub Choisir_produit(module_calcul As ZensaRio.frm_menus)
-        Ecran.Dialogues.Enqueue(
-            Sub(f)
-                MyProject.Forms.frm_produit.dgv_produit.ClearSelection()
-                MyProject.Forms.frm_produit.dgv_produit.Rows(0).Selected = True
-                MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
-            End Sub)
+        Ecran.Dialogues.Enqueue(AddressOf Valider_premier_produit)
         Montrer_seul(module_calcul)
         module_calcul.mnu_choix_produit.PerformClick()
     End Sub
