@@ -123,6 +123,9 @@ Partial Public Class frm_calcul_chemisage_circ
         rb_g4.Checked = tab_data(compteur)
         compteur = compteur + 1
         rb_g5.Checked = tab_data(compteur)
+        ' Setting the cover and the water height wrote the group's defaults: the file's E and k2 go back.
+        txt_E_sol.Text = tab_data(compteur - 11)
+        txt_k2_sol.Text = tab_data(compteur - 10)
         compteur = compteur + 1
         ' The calculation options go into the libre entry of the current calculation rather than
         ' into controls.

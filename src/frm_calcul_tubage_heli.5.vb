@@ -153,6 +153,9 @@ Partial Public Class frm_calcul_tubage_heli
         rb_g4.Checked = tab_data(i)
         i = i + 1
         rb_g5.Checked = tab_data(i)
+        ' Setting the cover and the water height wrote the group's defaults: the file's E and k2 go back.
+        txt_E_sol.Text = tab_data(i - 16)
+        txt_k2_sol.Text = tab_data(i - 15)
 
         '-------------------------------------------------------
         i = i + 1
