@@ -484,7 +484,7 @@ Public Class frm_calcul_chemisage_non_circ
         With texte(i)
             .type = "corps"
             .champ = "- Rayon de courbure des piédroits (mm) :"
-            If nud_rayon_courbure_piedroits.Enabled = False Then
+            If Not rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_courbure_piedroits.Value)
@@ -494,7 +494,7 @@ Public Class frm_calcul_chemisage_non_circ
         With texte(i)
             .type = "corps"
             .champ = "- Rayon du raccord radier/piédroit (mm) :"
-            If nud_rayon_radier_piedroit.Enabled = False Then
+            If rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_radier_piedroit.Value)
@@ -504,7 +504,7 @@ Public Class frm_calcul_chemisage_non_circ
         With texte(i)
             .type = "corps"
             .champ = "- Rayon de la voûte (mm) :"
-            If nud_rayon_voute.Enabled = False Then
+            If txt_geom.Text <> "ovoide_sc" Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_voute.Value)
@@ -557,7 +557,7 @@ Public Class frm_calcul_chemisage_non_circ
         i += 1
         With texte(i)
             .type = "corps" : .champ = "- Flèche admissible à LT (mm) :"
-            If nud_fleche_admissible.Enabled = False Then
+            If rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_fleche_admissible.Value)

@@ -709,7 +709,7 @@ Public Class frm_calcul_tubage_non_circ
         With texte(index)
             .type = "corps"
             .champ = "- Rayon de courbure des piédroits (mm) :"
-            If Not nud_rayon_courbure_piedroits.Enabled Then
+            If Not rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_courbure_piedroits.Value)
@@ -719,7 +719,7 @@ Public Class frm_calcul_tubage_non_circ
         With texte(index)
             .type = "corps"
             .champ = "- Rayon du raccord radier/piédroit (mm) :"
-            If Not nud_rayon_radier_piedroit.Enabled Then
+            If rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_radier_piedroit.Value)
@@ -729,7 +729,7 @@ Public Class frm_calcul_tubage_non_circ
         With texte(index)
             .type = "corps"
             .champ = "- Rayon de la voûte (mm) :"
-            If Not nud_rayon_voute.Enabled Then
+            If txt_geom.Text <> "ovoide_sc" Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_rayon_voute.Value)
@@ -817,7 +817,7 @@ Public Class frm_calcul_tubage_non_circ
         With texte(index)
             .type = "corps"
             .champ = "- Flèche admissible à LT (mm) :"
-            If Not nud_fleche_admissible.Enabled Then
+            If rb_critique.Checked Then
                 .val = "sans objet"
             Else
                 .val = CStr(nud_fleche_admissible.Value)

@@ -27,6 +27,21 @@ Public Class NoteDeCalcul
         Return m
     End Function
 
+    ''' <summary>MENU > Imprimer: the lines of the note as the module fills them while the preview is open.</summary>
+    Private Shared Function Texte_de_l_apercu(m As ZensaRio.frm_menus) As List(Of String)
+        Dim textes As List(Of String) = Nothing
+        Ecran.Dialogues.Enqueue(
+            Sub(f)
+                Assert.IsType(Of PrintPreviewDialog)(f)
+                Modules.Appeler(m, "rempli_note")
+                textes = texte.Select(Function(t) t.champ & " " & t.val).ToList()
+                f.Close()
+            End Sub)
+        m.mnu_imprimer.PerformClick()
+        Assert.NotNull(textes)
+        Return textes
+    End Function
+
     <Theory>
     <InlineData(0)>
     <InlineData(1)>
@@ -38,21 +53,23 @@ Public Class NoteDeCalcul
         Ecran.Executer(
             Sub()
                 Dim m = Module_avec_verdict(index)
-                Dim apercu_ouvert As Boolean
-                Ecran.Dialogues.Enqueue(
-                    Sub(f)
-                        apercu_ouvert = TypeOf f Is PrintPreviewDialog
-                        f.Close()
-                    End Sub)
-                m.mnu_imprimer.PerformClick()
-                Assert.True(apercu_ouvert)
-
-                Modules.Appeler(m, "rempli_note")
-                Dim textes = texte.Select(Function(t) t.champ & " " & t.val).ToList()
+                Dim textes = Texte_de_l_apercu(m)
                 Dim produit = Modules.Controle(Of TextBox)(m, If(index = 5, "txt_type_rehab", "txt_nom_produit")).Text
                 Assert.True(textes.Any(Function(t) t.Contains(produit)), produit)
                 Dim resultat = Modules.Controle(Of Control)(m, If(index = 5, "txt_debit_new", "lbl_resultat")).Text
                 Assert.True(textes.Any(Function(t) t.Contains(resultat)), resultat)
+                If index = 3 OrElse index = 4 Then
+                    ' The critical ovoid uses R alone, the sub-critical one R1, R2 and the deflection.
+                    Assert.Contains("- Rayon de courbure des piédroits (mm) : 1500", textes)
+                    Assert.Contains("- Rayon du raccord radier/piédroit (mm) : sans objet", textes)
+                    Modules.Controle(Of RadioButton)(m, "rb_sous_critique").Checked = True
+                    NonCirculaires.Dimensions(m)
+                    textes = Texte_de_l_apercu(m)
+                    Assert.Contains("- Rayon de courbure des piédroits (mm) : sans objet", textes)
+                    Assert.Contains("- Rayon du raccord radier/piédroit (mm) : 250", textes)
+                    Assert.Contains("- Rayon de la voûte (mm) : 500", textes)
+                    Assert.Contains("- Flèche admissible à LT (mm) : 20", textes)
+                End If
 
                 Dim note = CType(GetType(ZensaRio.frm_menus).GetField("note", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), PrintDocument)
                 Dim controleur As New PreviewPrintController
