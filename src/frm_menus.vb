@@ -119,6 +119,12 @@ Partial Public Class frm_menus
         Dim y As Single = e.MarginBounds.Top
 
         e.HasMorePages = False
+        ' Under Mono, a printer page draws text as if its 1/100-inch units were points, unlike the
+        ' frames and images: that page is drawn in points, scaled to 1/100 inch (72/100).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not note.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
 
 
 

@@ -179,11 +179,6 @@ Module mod_var_sub_glob
         centered.Alignment = StringAlignment.Center
         justifie.Alignment = StringAlignment.Near
         bd_pag.Alignment = StringAlignment.Center
-        ' The boxes are measured to fit the text. Without NoClip, Mono drops a text drawn in its
-        ' box on a printer page.
-        centered.FormatFlags = StringFormatFlags.NoClip
-        justifie.FormatFlags = StringFormatFlags.NoClip
-        bd_pag.FormatFlags = StringFormatFlags.NoClip
 
         ' texte must already be filled. Entries whose type is not listed keep their font and
         ' format.

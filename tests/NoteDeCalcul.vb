@@ -1,4 +1,5 @@
 Imports System.Drawing.Printing
+Imports System.IO
 Imports ZensaRio.My
 Imports ZensaRio.mod_var_sub_glob
 
@@ -94,6 +95,10 @@ Public Class NoteDeCalcul
     <Fact>
     Public Sub Le_bouton_imprimante_de_l_apercu_imprime_la_note_sur_l_imprimante()
         Dim apercus As New List(Of Boolean)
+        Dim dossier_pdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(dossier_pdf)
+        Dim avant = Directory.GetFiles(dossier_pdf, "*.pdf")
+        Dim couverture As String = Nothing
         Ecran.Executer(
             Sub()
                 Dim m = Module_avec_verdict(0)
@@ -110,9 +115,28 @@ Public Class NoteDeCalcul
                         boutons.First(Function(b) b.Text = "OK").PerformClick()
                     End Sub)
                 m.mnu_imprimer.PerformClick()
+                Modules.Appeler(m, "rempli_note")
+                couverture = texte.First(Function(t) t.champ = "- Hauteur de couverture (m) :").val
             End Sub)
         Assert.True(apercus.First())
         Assert.False(apercus.Last())
+
+        ' The PDF printer writes the page under ~/PDF: the whole title, the right column's values
+        ' and the footer are on it, as in the preview.
+        Dim page = ""
+        For essai = 1 To 100
+            Dim pdf = Directory.GetFiles(dossier_pdf, "*.pdf").Except(avant).FirstOrDefault()
+            If pdf IsNot Nothing Then
+                Dim lecture = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                page = lecture.StandardOutput.ReadToEnd()
+                lecture.WaitForExit()
+                If lecture.ExitCode = 0 AndAlso page.Trim() <> "" Then Exit For
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Contains("DIMENSIONNEMENT MECANIQUE DES CANALISATIONS D'ASSAINISSEMENT", page)
+        Assert.Matches("Hauteur de couverture \(m\) : +" & couverture.Replace(".", "\."), page)
+        Assert.Contains("Note de calcul établie avec le logiciel", page)
     End Sub
 
 End Class
