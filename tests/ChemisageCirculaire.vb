@@ -49,21 +49,7 @@ Public Class ChemisageCirculaire
                 Assert.Equal(verdict, m.lbl_resultat.Text)
                 Assert.Equal(criteres, resu(0).crit)
 
-                ' Soil group G5, with E and k2 typed.
-                m.rb_g5.Checked = True
-                m.txt_E_sol.Text = "6"
-                m.txt_k2_sol.Text = CStr(0.35)
-                m.nud_hauteur_couverture.Value = 1.5D
-                verdict = m.lbl_resultat.Text
-                Assert.StartsWith("Le produit", verdict)
-                criteres = CType(resu(0).crit.Clone(), Double())
-                fichier = Modules.Sauvegarder(m)
-                m = CType(Modules.Nouveau(0), ZensaRio.frm_calcul_chemisage_circ)
-                Modules.Montrer_seul(m)
-                Modules.Charger(m, fichier)
-                Assert.Equal({"6", CStr(0.35)}, {m.txt_E_sol.Text, m.txt_k2_sol.Text})
-                Assert.Equal(verdict, m.lbl_resultat.Text)
-                Assert.Equal(criteres, resu(0).crit)
+                Modules.Recharger_sol_G5(0, m)
             End Sub)
     End Sub
 

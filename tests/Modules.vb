@@ -80,6 +80,27 @@ Public Module Modules
         lecture_jdd_en_cours = False
     End Sub
 
+    ''' <summary>
+    ''' Soil group G5 with E and k2 typed in the module, saved, then loaded into a new form of it:
+    ''' E, k2, the verdict and the criteria come back.
+    ''' </summary>
+    Public Sub Recharger_sol_G5(index As Integer, module_calcul As ZensaRio.frm_menus)
+        Controle(Of RadioButton)(module_calcul, "rb_g5").Checked = True
+        Controle(Of TextBox)(module_calcul, "txt_E_sol").Text = "6"
+        Controle(Of TextBox)(module_calcul, "txt_k2_sol").Text = CStr(0.35)
+        Saisir(module_calcul, ("nud_hauteur_couverture", 1.5D))
+        Dim verdict = Controle(Of Label)(module_calcul, "lbl_resultat").Text
+        Assert.StartsWith("Le produit", verdict)
+        Dim criteres = CType(resu(index).crit.Clone(), Double())
+        Dim fichier = Sauvegarder(module_calcul)
+        Dim m = Nouveau(index)
+        Montrer_seul(m)
+        Charger(m, fichier)
+        Assert.Equal({"6", CStr(0.35)}, {Controle(Of TextBox)(m, "txt_E_sol").Text, Controle(Of TextBox)(m, "txt_k2_sol").Text})
+        Assert.Equal(verdict, Controle(Of Label)(m, "lbl_resultat").Text)
+        Assert.Equal(criteres, resu(index).crit)
+    End Sub
+
     ''' <summary>A control of the module found by its name, for the modules that share control names.</summary>
     Public Function Controle(Of T As Control)(module_calcul As Form, nom As String) As T
         Return CType(module_calcul.Controls.Find(nom, True)(0), T)

@@ -76,21 +76,7 @@ Public Class TubageCirculaire
                 Modules.Charger(m, fichier)
                 Assert.Equal(criteres, resu(index).crit)
 
-                ' Soil group G5, with E and k2 typed, into a new form.
-                Modules.Controle(Of RadioButton)(m, "rb_g5").Checked = True
-                Modules.Controle(Of TextBox)(m, "txt_E_sol").Text = "6"
-                Modules.Controle(Of TextBox)(m, "txt_k2_sol").Text = CStr(0.35)
-                Modules.Saisir(m, ("nud_hauteur_couverture", 1.5D))
-                verdict = Modules.Controle(Of Label)(m, "lbl_resultat").Text
-                Assert.StartsWith("Le produit", verdict)
-                criteres = CType(resu(index).crit.Clone(), Double())
-                fichier = Modules.Sauvegarder(m)
-                m = Modules.Nouveau(index)
-                Modules.Montrer_seul(m)
-                Modules.Charger(m, fichier)
-                Assert.Equal({"6", CStr(0.35)}, {Modules.Controle(Of TextBox)(m, "txt_E_sol").Text, Modules.Controle(Of TextBox)(m, "txt_k2_sol").Text})
-                Assert.Equal(verdict, Modules.Controle(Of Label)(m, "lbl_resultat").Text)
-                Assert.Equal(criteres, resu(index).crit)
+                Modules.Recharger_sol_G5(index, m)
             End Sub)
     End Sub
 
