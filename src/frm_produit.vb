@@ -122,6 +122,8 @@ Public Class frm_produit
         ''''''''''Sous programme de suppression d'un produit de la base de donnée sélectionnée''''''''''''''''''''''
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
+        ' With no row selected, trouve_index would give the first product: nothing is deleted.
+        If dgv_produit.SelectedRows.Count = 0 Then Exit Sub
         Dim questionnaire As DialogResult = MessageBox.Show("Si vous confirmez la suppression, ce produit sera définitivement effacé de votre base de données. Voulez-vous vraiment supprimer ce produit ?", "Suppression d'un produit de la base de données", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
         If questionnaire = DialogResult.No Then
             Exit Sub

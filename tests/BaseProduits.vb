@@ -56,6 +56,9 @@ Public Class BaseProduits
                 Ecran.Reponse = DialogResult.Yes
                 Ouvrir_base(
                     Sub(f)
+                        ' With no row selected, Supprimer deletes nothing.
+                        MyProject.Forms.frm_produit.dgv_produit.ClearSelection()
+                        MyProject.Forms.frm_produit.btn_supprimer_produit.PerformClick()
                         Modules.Selectionner(0)
                         MyProject.Forms.frm_produit.btn_copier_produit.PerformClick()
                         Modules.Selectionner(0)
