@@ -308,8 +308,12 @@ Partial Public Class frm_calcul_chemisage_circ
         Dim psy_reduit As Double
         psy_reduit = 0
 
-        ' Every input must be numeric before calculating. Otherwise the label keeps the previous
-        ' result.
+        ' Every input must be numeric before calculating. Otherwise, once a product is chosen, the
+        ' label says so until the calculation below replaces it.
+        If txt_nom_produit.Text <> "" Then
+            lbl_resultat.ForeColor = color_text_pb
+            lbl_resultat.Text = "Valeur(s) incorrecte(s)"
+        End If
         If Not (IsNumeric(txt_pv_sol.Text) AndAlso IsNumeric(txt_etat.Text) AndAlso _
                 IsNumeric(txt_res_lt.Text) AndAlso IsNumeric(txt_E0k.Text) AndAlso _
                 IsNumeric(txt_E50.Text) AndAlso IsNumeric(txt_coef_poisson.Text) AndAlso _

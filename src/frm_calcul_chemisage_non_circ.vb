@@ -255,6 +255,12 @@ Public Class frm_calcul_chemisage_non_circ
         If nud_hauteur_piedroits.Value = 0 And (nud_hauteur_piedroits.Enabled = True Or txt_geom.Text = "dalot") Then nud_hauteur_piedroits.BackColor = color_fond_pb
         If nud_fleche_admissible.Value = 0 And nud_fleche_admissible.Enabled = True Then nud_fleche_admissible.BackColor = color_fond_pb
 
+        ' A product field that is not numeric ends the update with this message, which every
+        ' other outcome below replaces.
+        grp_resultat.Width = 237
+        lbl_resultat.Font = resultat_grande_taille
+        lbl_resultat.ForeColor = color_text_pb
+        lbl_resultat.Text = "Valeur(s) incorrecte(s)"
         If txt_nom_produit.Text = "" Then
             grp_resultat.Width = 237
             lbl_resultat.Font = resultat_grande_taille

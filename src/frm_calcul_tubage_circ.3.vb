@@ -65,8 +65,10 @@ Partial Public Class frm_calcul_tubage_circ
             Exit Sub
         End If
 
-        ' Any non-numeric field ends the update without touching lbl_resultat, so the label keeps
-        ' its previous message.
+        ' Any non-numeric field ends the update with this message, until the calculation below
+        ' replaces it.
+        Me.lbl_resultat.ForeColor = color_text_pb
+        Me.lbl_resultat.Text = "Valeur(s) incorrecte(s)"
         If IsNumeric(Me.txt_pv_sol.Text) = False OrElse IsNumeric(Me.txt_etat.Text) = False OrElse _
             IsNumeric(Me.txt_S0.Text) = False OrElse IsNumeric(Me.txt_coef_poisson.Text) = False OrElse _
             IsNumeric(Me.txt_diam_produit_ext.Text) = False OrElse IsNumeric(Me.txt_epaisseur_produit.Text) = False OrElse _

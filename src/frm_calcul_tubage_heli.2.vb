@@ -360,8 +360,10 @@ Partial Public Class frm_calcul_tubage_heli
                 lbl_resultat.ForeColor = color_text_pb
                 lbl_resultat.Text = "Valeur(s) incorrecte(s)"
             Else
-                ' If any required field is not numeric, the sub exits without touching
-                ' lbl_resultat, so the previous message stays on screen.
+                ' If any required field is not numeric, the sub exits with this message, which the
+                ' calculation below otherwise replaces.
+                lbl_resultat.ForeColor = color_text_pb
+                lbl_resultat.Text = "Valeur(s) incorrecte(s)"
                 If Not (IsNumeric(txt_pv_sol.Text) And IsNumeric(txt_etat.Text) And IsNumeric(txt_S0.Text) And IsNumeric(txt_coef_poisson.Text) _
                         And IsNumeric(txt_diam_produit_ext.Text) And IsNumeric(txt_epaisseur_produit.Text) And IsNumeric(txt_taux_fluage.Text) And IsNumeric(txt_E_sol.Text) _
                         And IsNumeric(txt_k2_sol.Text) And IsNumeric(txt_charges_permanentes.Text) And IsNumeric(txt_aire_tab.Text) And IsNumeric(txt_inertie_tab.Text)) _

@@ -16,6 +16,8 @@ Public Class ChemisageCirculaire
                 Assert.InRange(critere, 0.01, 1)
                 m.nud_epaisseur_produit.Value = m.nud_epaisseur_produit.Value * 2
                 Assert.NotEqual(critere, resu(0).crit(6))
+                m.txt_E_sol.Text = ""
+                Assert.Equal("Valeur(s) incorrecte(s)", m.lbl_resultat.Text)
             End Sub)
     End Sub
 

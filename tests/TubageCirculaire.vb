@@ -25,6 +25,8 @@ Public Class TubageCirculaire
                 coulis.Checked = False
                 Assert.StartsWith("Le produit", resultat.Text)
                 Assert.NotEqual(avec_coulis, resu(index).crit)
+                Modules.Controle(Of TextBox)(m, "txt_charges_permanentes").Text = ""
+                Assert.Equal("Valeur(s) incorrecte(s)", resultat.Text)
             End Sub)
     End Sub
 
