@@ -99,6 +99,8 @@ Partial Public Class frm_calcul_tubage_circ
             nud_diam_conduite_ext.Minimum = nud_diam_conduite_int.Value
         Else
             nud_diam_conduite_ext.Enabled = False
+            ' The Minimum left by the checked branch would refuse the value below.
+            nud_diam_conduite_ext.Minimum = 0
             ' When not entered by the user, the external diameter is 1.2 times the internal one.
             ' Example: 500 gives 600.
             nud_diam_conduite_ext.Value = 1.2 * nud_diam_conduite_int.Value

@@ -63,6 +63,8 @@ Partial Public Class frm_calcul_tubage_heli
             nud_diam_conduite_ext.Minimum = nud_diam_conduite_int.Value
         Else
             nud_diam_conduite_ext.Enabled = False
+            ' The Minimum left by the checked branch would refuse the value below.
+            nud_diam_conduite_ext.Minimum = 0
             ' When the dimensions are not entered, the host pipe's outside diameter is taken as
             ' 1.2 times its inside diameter. For example, 800 gives 960.
             nud_diam_conduite_ext.Value = 1.2 * nud_diam_conduite_int.Value

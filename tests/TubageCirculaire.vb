@@ -33,6 +33,24 @@ Public Class TubageCirculaire
     <Theory>
     <InlineData(1)>
     <InlineData(2)>
+    Public Sub Decocher_Dimensions_puis_reduire_le_diametre_interieur(index As Integer)
+        Ecran.Executer(
+            Sub()
+                Dim m = Modules.Nouveau(index)
+                Modules.Choisir_produit(m)
+                Modules.Controle(Of CheckBox)(m, "chk_coulis").Checked = True
+                Modules.Saisir(m, ("nud_diam_conduite_int", 1200D))
+                Dim dimensions = Modules.Controle(Of CheckBox)(m, "chk_dimensions")
+                dimensions.Checked = True
+                dimensions.Checked = False
+                Modules.Saisir(m, ("nud_diam_conduite_int", 900D))
+                Assert.Equal(1080D, Modules.Controle(Of NumericUpDown)(m, "nud_diam_conduite_ext").Value)
+            End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
     Public Sub Une_etude_sauvegardee_se_recharge_dans_tout_etat_du_formulaire(index As Integer)
         Ecran.Executer(
             Sub()
