@@ -4,16 +4,18 @@ Public Class frm_charges_roulantes
 
     Private Sub frm_charges_roulantes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' Read first: ticking the railway loads below asks the track count, starting from it.
-        nb_voies = roulantes(index_calcul).nb_voies_ferroviaires
-
+        ' Restoring the saved ticks is not the user ticking the railway loads: no track count is asked.
+        RemoveHandler chklb_classe_trafic.ItemCheck, AddressOf ferrov
         For i = 0 To roulantes(index_calcul).trafic.GetUpperBound(0)
 
             chklb_classe_trafic.SetItemChecked(i, roulantes(index_calcul).trafic(i))
 
         Next i
+        AddHandler chklb_classe_trafic.ItemCheck, AddressOf ferrov
 
         txt_autres_charges_roulantes.Text = roulantes(index_calcul).autres_charges
+
+        nb_voies = roulantes(index_calcul).nb_voies_ferroviaires
 
     End Sub
 

@@ -36,11 +36,20 @@ Public Class FenetresCommunes
                 Assert.Equal(0.9D, m.nud_hauteur_couverture.Minimum)
                 Assert.Equal(0.9D, m.nud_hauteur_couverture.Value)
 
+                ' Reopened with the railway loads ticked: the track count is not asked again.
                 MyProject.Forms.frm_charges_roulantes = Nothing
-                Ecran.Dialogues.Enqueue(Sub(f) Saisir_nombre_de_voies(f, "3"))
-                Ecran.Dialogues.Enqueue(Sub(f) MyProject.Forms.frm_charges_roulantes.btn_charges_roulantes_ok.PerformClick())
+                Dim fenetres As New List(Of Type)
+                Dim repondre As Action(Of Form) =
+                    Sub(f)
+                        fenetres.Add(f.GetType())
+                        If TypeOf f Is ZensaRio.frm_charges_roulantes Then MyProject.Forms.frm_charges_roulantes.btn_charges_roulantes_ok.PerformClick() Else f.Close()
+                    End Sub
+                Ecran.Dialogues.Enqueue(repondre)
+                Ecran.Dialogues.Enqueue(repondre)
                 m.btn_ouvre_charges_roulantes.PerformClick()
-                Assert.Equal("3", roulantes(1).nb_voies_ferroviaires)
+                Assert.Equal({GetType(ZensaRio.frm_charges_roulantes)}, fenetres)
+                Assert.Equal("2", roulantes(1).nb_voies_ferroviaires)
+                Assert.True(roulantes(1).trafic(7))
             End Sub)
         Assert.Equal({"La saisie est incorrecte. La saisie pour ""Autres charges roulantes"" doit être une valeur numérique positive ou nulle"}, Ecran.Messages)
     End Sub
