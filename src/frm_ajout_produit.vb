@@ -332,11 +332,12 @@ Public Class frm_ajout_produit
         If forme_chargee = True Then
             If sender.tag <> "Appellation commerciale du produit" AndAlso sender.tag <> "Type de résine" AndAlso sender.tag <> "Matériau" Then
                 ' Both comma and point become SeparateurDecimal, so IsNumeric and CDbl, which
-                ' follow the culture, read either form the same way. The caret is then moved to
-                ' the end, because replacing Text puts it back at the start.
+                ' follow the culture, read either form the same way. The caret is then put back
+                ' where it was, because replacing Text puts it back at the start.
+                Dim position As Integer = sender.SelectionStart
                 sender.text = sender.text.Replace(",", SeparateurDecimal).Replace(".", SeparateurDecimal)
                 'bon placement du curseur
-                sender.select(sender.text.length, 0)
+                sender.select(position, 0)
             End If
         End If
     End Sub

@@ -22,6 +22,7 @@ Public Class BaseProduits
     Public Sub Ajouter_un_produit_refuse_un_champ_vide_puis_l_accepte()
         Dossier.Produits(1)
         Dim verrouille As Boolean
+        Dim saisie As String = Nothing
         Ecran.Executer(
             Sub()
                 Ouvrir_base(
@@ -34,6 +35,12 @@ Public Class BaseProduits
                         verrouille = a.txt_val_13.Text = "sans objet" AndAlso Not a.txt_val_13.Enabled AndAlso
                                      a.txt_val_19.Text = "sans objet" AndAlso Not a.txt_val_19.Enabled
                         a.txt_val_1.Text = "PE_630_38"
+                        ' Typing inside a number: each character lands at the caret.
+                        a.txt_val_4.Text = "600"
+                        a.txt_val_4.Select(1, 0)
+                        a.txt_val_4.SelectedText = "3"
+                        a.txt_val_4.SelectedText = ","
+                        saisie = a.txt_val_4.Text
                         a.txt_val_4.Text = "630" : a.txt_val_5.Text = "554" : a.txt_val_6.Text = "6"
                         a.txt_val_7.Text = "38" : a.txt_val_8.Text = "0.4" : a.txt_val_9.Text = "8"
                         a.txt_val_10.Text = "4" : a.txt_val_11.Text = "20" : a.txt_val_14.Text = "5"
@@ -43,6 +50,7 @@ Public Class BaseProduits
                     End Sub)
             End Sub)
         Assert.True(verrouille)
+        Assert.Equal("63" & SeparateurDecimal & "00", saisie)
         Assert.Equal({"La caractéristique n'est pas renseignée, veuillez le faire"}, Ecran.Messages)
         Assert.Equal({"PE_500_30", "PE_630_38"}, Noms())
         Assert.Equal("sans objet", base_produits(1)(1)(12))
