@@ -121,8 +121,8 @@ Partial Public Class frm_calcul_tubage_circ
         ' Receives psy_reduit from calcul_etat by reference.
         Dim pr_reduit As Double = 0
 
-        ' Arguments are positional. The last four map to pr (largest rolling load), pwe
-        ' (groundwater), per (soil) and pep (permanent loads), so their order must follow the
+        ' Arguments are positional. The last four map to pep (permanent loads), per (largest
+        ' rolling load), pwe (groundwater) and pr (soil), so their order must follow the
         ' signature.
         calcul_etat(Me.txt_etat.Text, Me.txt_materiau.Text, _
         Me.txt_type_paroi.Text, Me.txt_diam_produit_ext.Text, Me.txt_def_ini.Text, _
