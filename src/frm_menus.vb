@@ -92,6 +92,9 @@ Partial Public Class frm_menus
         If apercu.ShowDialog() = DialogResult.OK Then
             note.Print()
         End If
+        ' The button serves the next preview, so it is taken off this one before it is released.
+        apercu.Controls.Remove(btn_impression)
+        apercu.Dispose()
 
     End Sub
     Private Sub impression() Handles btn_impression.Click
@@ -144,10 +147,12 @@ Partial Public Class frm_menus
         End Select
         rempli_type()
 
-        Dim bmp As Bitmap = My.Resources.norvevex
+        Dim logo As Bitmap = My.Resources.norvevex
         ' Shrinks the logo to 1/11 in each dimension. Example: 1100 x 770 becomes 100 x 70.
-        bmp = New Bitmap(bmp, CInt(bmp.Width / 11), CInt(bmp.Height / 11))
+        Dim bmp As New Bitmap(logo, CInt(logo.Width / 11), CInt(logo.Height / 11))
         e.Graphics.DrawImage(bmp, e.PageBounds.Left + 40, e.PageBounds.Top + 40)
+        logo.Dispose()
+        bmp.Dispose()
 
 
         dessine_zone(e, y, "titres")
