@@ -70,6 +70,7 @@ Public Class frm_produit
         ''''''''''Sous programme de modification du produit d'un produit de la base de donnée sélectionnée'''''''''
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         '''''''''''création d'un formulaire si modifier_produit est true
+        If dgv_produit.SelectedRows.Count = 0 Then Exit Sub
         index_produit = trouve_index()
 
         ' Set before the dialog opens, together with index_produit above.
@@ -86,6 +87,7 @@ Public Class frm_produit
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         '''''''''''trouve l'index du produit à copier
 
+        If dgv_produit.SelectedRows.Count = 0 Then Exit Sub
         Dim index_produit_copie As Integer
         Dim liste_copie_produit As List(Of String) = New List(Of String)
         Dim liste_nouveau_produit As List(Of String) = New List(Of String)
@@ -122,7 +124,6 @@ Public Class frm_produit
         ''''''''''Sous programme de suppression d'un produit de la base de donnée sélectionnée''''''''''''''''''''''
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-        ' With no row selected, trouve_index would give the first product: nothing is deleted.
         If dgv_produit.SelectedRows.Count = 0 Then Exit Sub
         Dim questionnaire As DialogResult = MessageBox.Show("Si vous confirmez la suppression, ce produit sera définitivement effacé de votre base de données. Voulez-vous vraiment supprimer ce produit ?", "Suppression d'un produit de la base de données", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
         If questionnaire = DialogResult.No Then
@@ -140,6 +141,7 @@ Public Class frm_produit
         '''''''''''''''''''''''sub permettant de fermer le formulaire frm_produit'''''''''''''''''''''''''''''''''
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
+        If dgv_produit.SelectedRows.Count = 0 Then Exit Sub
         index_produit = trouve_index()
         ' Only the validate path sets this to False. Cancel sets it to True.
         choix_produit_annule = False
@@ -179,7 +181,7 @@ Public Class frm_produit
             If dgv_produit.Rows.Item(i).Selected = True Then
                 ' Rows are matched by the value in column 0, so IndexOf gives the first product
                 ' with that name when names repeat, and -1 if none matches. With no row selected
-                ' the function returns 0.
+                ' the function returns 0, so its callers do nothing when no row is selected.
                 trouve_index = liste_reference_produit.IndexOf(CStr(dgv_produit.Item(0, i).Value))
             End If
         Next

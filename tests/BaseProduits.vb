@@ -64,9 +64,12 @@ Public Class BaseProduits
                 Ecran.Reponse = DialogResult.Yes
                 Ouvrir_base(
                     Sub(f)
-                        ' With no row selected, Supprimer deletes nothing.
+                        ' With no row selected, each button does nothing.
                         MyProject.Forms.frm_produit.dgv_produit.ClearSelection()
                         MyProject.Forms.frm_produit.btn_supprimer_produit.PerformClick()
+                        MyProject.Forms.frm_produit.btn_copier_produit.PerformClick()
+                        MyProject.Forms.frm_produit.btn_modifier_produit.PerformClick()
+                        MyProject.Forms.frm_produit.btn_produit_valider.PerformClick()
                         Modules.Selectionner(0)
                         MyProject.Forms.frm_produit.btn_copier_produit.PerformClick()
                         Modules.Selectionner(0)
