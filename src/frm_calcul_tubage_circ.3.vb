@@ -489,7 +489,7 @@ Partial Public Class frm_calcul_tubage_circ
                 resu(index_calcul).crit(8) = DNt / (eps_lt_decimal / gammaMeps)
             End If
 
-            Dim C_memire, goz As Double
+            Dim C_memire, ncr As Double
             C_memire = Esol / (8 * S0 * (1 - poisson_sol ^ 2))
             kepsilon3_contact = Lambda_memire / (48 * S0) * (1 - k2_sol) * pr / (1 + B_memire * C_memire)
             'Hérité de V1-xlsm
@@ -506,9 +506,9 @@ Partial Public Class frm_calcul_tubage_circ
 
             ' Pression critique de flambement instable propre au produit
             '-----------------------------------------------------------
-            goz = 1.32 * (qsol / gammaME) ^ (1 / 3) * (Esol / (1 - poisson_sol ^ 2)) ^ (2 / 3)
-            ' crit(7) sets all factored loads against the buckling pressure goz.
-            resu(index_calcul).crit(7) = (gammaG * (per + pep + pr) + pcp) / goz
+            ncr = 1.32 * (qsol / gammaME) ^ (1 / 3) * (Esol / (1 - poisson_sol ^ 2)) ^ (2 / 3)
+            ' crit(7) sets all factored loads against the buckling pressure ncr.
+            resu(index_calcul).crit(7) = (gammaG * (per + pep + pr) + pcp) / ncr
 
         End If
 

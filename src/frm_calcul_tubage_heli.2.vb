@@ -337,11 +337,11 @@ Partial Public Class frm_calcul_tubage_heli
 
     Private Sub maj_calcul_etat() Handles txt_charges_permanentes.TextChanged, txt_S0.TextChanged, nud_hauteur_nappe.ValueChanged, nud_hauteur_couverture.ValueChanged, chk_autres_imperfections.CheckedChanged, nud_ovalisation.ValueChanged, chk_nappe.CheckedChanged, nud_diam_conduite_int.ValueChanged, chk_sol_dejauge.CheckedChanged, txt_k2_sol.TextChanged, txt_pv_sol.TextChanged, txt_E_sol.TextChanged, nud_diam_conduite_ext.ValueChanged, chk_dimensions.CheckedChanged, txt_diam_produit_ext.TextChanged, nud_h_intrusion.ValueChanged, nud_angle.ValueChanged, txt_etat.TextChanged, txt_coef_poisson.TextChanged, chk_coulis.CheckedChanged, nud_hauteur_remplissage_w.ValueChanged, chk_pression_int.CheckedChanged, nud_hauteur_injection.ValueChanged, txt_pv_coulis.TextChanged, txt_distance_axe_extrados.TextChanged, txt_inertie_tab.TextChanged, txt_aire_tab.TextChanged, txt_taux_fluage.TextChanged, txt_epaisseur_produit.TextChanged
 
-        Dim pression_coulis As Double
+        Dim pv_coulis As Double
 
-        ' The value starts at 0 on every run, so a deflection left over from an earlier product
+        ' The value starts at 0 on every run, so a reduced angle left over from an earlier product
         ' cannot carry into this check.
-        Dim max_deflexion As Double = 0
+        Dim psy_reduit As Double = 0
 
         txt_pv_coulis.BackColor = color_fond_ok
         nud_hauteur_injection.BackColor = color_fond_ok
@@ -374,19 +374,19 @@ Partial Public Class frm_calcul_tubage_heli
                 P_sol = mod_var_sub_glob.calcul_pression_sol(libre(index_calcul).terzaghi, chk_sol_dejauge.Checked, CDbl(nud_hauteur_couverture.Value), CDbl(nud_hauteur_nappe.Value), txt_diam_produit_ext.Text, txt_pv_sol.Text)
                 P_nappe = mod_var_sub_glob.calcul_pression_nappe(chk_nappe.Checked, CDbl(nud_hauteur_nappe.Value), CDbl(txt_diam_produit_ext.Text))
                 P_roul = mod_var_sub_glob.calcul_charges_roulantes(CDbl(nud_hauteur_couverture.Value), CDbl(txt_diam_produit_ext.Text))
-                ' The grout pressure counts only when grout is selected and its density is
+                ' The grout's unit weight counts only when grout is selected and it is
                 ' numeric. Otherwise it is 0.
-                pression_coulis = 0
-                If chk_coulis.Checked And IsNumeric(txt_pv_coulis.Text) Then pression_coulis = CDbl(txt_pv_coulis.Text)
+                pv_coulis = 0
+                If chk_coulis.Checked And IsNumeric(txt_pv_coulis.Text) Then pv_coulis = CDbl(txt_pv_coulis.Text)
 
                 'Appel au calcul
                 calcul_etat(txt_etat.Text, txt_diam_produit_ext.Text, txt_epaisseur_produit.Text, txt_coef_poisson.Text, txt_S0.Text, txt_taux_fluage.Text, txt_aire_tab.Text, txt_inertie_tab.Text, txt_distance_axe_extrados.Text, chk_dimensions.Checked, CDbl(nud_diam_conduite_int.Value), _
                               CDbl(nud_diam_conduite_ext.Value), libre(index_calcul).gap, libre(index_calcul).lambda, libre(index_calcul).mu, CDbl(nud_ovalisation.Value), CDbl(nud_angle.Value), CDbl(nud_h_intrusion.Value), chk_autres_imperfections.Checked, _
-                              txt_E_sol.Text, txt_k2_sol.Text, chk_coulis.Checked, chk_pression_int.Checked, nud_hauteur_remplissage_w.Value, pression_coulis, nud_hauteur_injection.Value, txt_charges_permanentes.Text, P_roul.Max, P_nappe, P_sol, max_deflexion)
+                              txt_E_sol.Text, txt_k2_sol.Text, chk_coulis.Checked, chk_pression_int.Checked, nud_hauteur_remplissage_w.Value, pv_coulis, nud_hauteur_injection.Value, txt_charges_permanentes.Text, P_roul.Max, P_nappe, P_sol, psy_reduit)
                 'Affichage de la conclusion provisoire
 
-                If max_deflexion > 0.7 Then
-                    ' Deflection above 0.7 is reported before, and instead of, the criterion
+                If psy_reduit > 0.7 Then
+                    ' A reduced angle above 0.7 is reported before, and instead of, the criterion
                     ' results.
                     lbl_resultat.ForeColor = color_text_pb
                     lbl_resultat.Text = "Angle trop important"
