@@ -4,7 +4,6 @@ Public Class frm_detail
     ''' crit(i)/pb(i) and one field: 0-1 grout, 2-5 groundwater, 6-10 traffic state.
     ''' </summary>
     Dim visu As New List(Of CheckBox)
-    Dim tempo As CheckBox
 
     Private Sub frm_detail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Must run before any flag is set, so every field starts hidden and every text box starts
@@ -16,8 +15,7 @@ Public Class frm_detail
         ' check needs both a larger bound and a branch there.
         For i = 0 To 10
             'création de la table de checkbox visibles ou non. 0=pas visu. 1=visu
-            tempo = New CheckBox
-            visu.Add(tempo)
+            visu.Add(New CheckBox)
             ' A new checkbox is already unchecked and no handler is attached yet, so this raises
             ' no event.
             visu(i).Checked = False

@@ -103,10 +103,9 @@ Partial Public Class frm_menus
         ' document once the dialog is closed, since the open preview sets its own controller on the
         ' document while it redraws, and it also applies to every later Print call, including the
         ' one after the preview.
-        Dim style_curseur_btn_impression As New System.Drawing.Printing.StandardPrintController
         dialogue_impression.Document = note
         If dialogue_impression.ShowDialog() = DialogResult.OK Then
-            note.PrintController = style_curseur_btn_impression
+            note.PrintController = New System.Drawing.Printing.StandardPrintController
             note.Print()
         End If
     End Sub
