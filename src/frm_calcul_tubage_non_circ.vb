@@ -841,7 +841,7 @@ Public Class frm_calcul_tubage_non_circ
             .champ = "- Vide annulaire (mm) :"
             ' This shows criterion 21 of the last calculation, so it only matches the form after
             ' maj_calcul_etat has run.
-            .val = Format(resu(index_calcul).crit(21), "0.0")
+            .val = Format(resu(index_calcul).crit(enum_crit_non_circ.S_V_annul), "0.0")
         End With
 
         'Caractéristiques du sol
@@ -934,21 +934,21 @@ Public Class frm_calcul_tubage_non_circ
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(2) & " :"
-                .val = Format(resu(index_calcul).crit(2), "0.00")
+                .champ = "- " & resu_nom(enum_crit_non_circ.e_wu_sus_gwe1) & " :"
+                .val = Format(resu(index_calcul).crit(enum_crit_non_circ.e_wu_sus_gwe1), "0.00")
             End With
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(3) & " :"
-                .val = Format(resu(index_calcul).crit(3), "0.00")
+                .champ = "- " & resu_nom(enum_crit_non_circ.Flambement_pur) & " :"
+                .val = Format(resu(index_calcul).crit(enum_crit_non_circ.Flambement_pur), "0.00")
             End With
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(4) & " :"
+                .champ = "- " & resu_nom(enum_crit_non_circ.res_t_gwe1) & " :"
                 If txt_materiau.Text = "PRV" Then
-                    .val = Format(resu(index_calcul).crit(4), "0.00")
+                    .val = Format(resu(index_calcul).crit(enum_crit_non_circ.res_t_gwe1), "0.00")
                 Else
                     .val = "sans objet"
                 End If
@@ -962,15 +962,15 @@ Public Class frm_calcul_tubage_non_circ
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(2) & " :"
-                .val = Format(resu(index_calcul).crit(2), "0.00")
+                .champ = "- " & resu_nom(enum_crit_non_circ.e_wu_sus_gwe1) & " :"
+                .val = Format(resu(index_calcul).crit(enum_crit_non_circ.e_wu_sus_gwe1), "0.00")
             End With
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(4) & " :"
+                .champ = "- " & resu_nom(enum_crit_non_circ.res_t_gwe1) & " :"
                 If txt_materiau.Text = "PRV" Then
-                    .val = Format(resu(index_calcul).crit(4), "0.00")
+                    .val = Format(resu(index_calcul).crit(enum_crit_non_circ.res_t_gwe1), "0.00")
                 Else
                     .val = "sans objet"
                 End If
@@ -983,8 +983,8 @@ Public Class frm_calcul_tubage_non_circ
             index = index + 1
             With texte(index)
                 .type = "corps"
-                .champ = "- " & resu_nom(5) & " :"
-                .val = Format(resu(index_calcul).crit(5), "0.00")
+                .champ = "- " & resu_nom(enum_crit_non_circ.delta_d_sus_gwe1) & " :"
+                .val = Format(resu(index_calcul).crit(enum_crit_non_circ.delta_d_sus_gwe1), "0.00")
             End With
         End If
 

@@ -304,7 +304,7 @@ Module mod_var_sub_glob
         ' 0.01 give z = 3.1686 and gap_theo = 0.5043, and gap = 0.01 (1 % before the division)
         ' gives 0.00504. Index 21 lies outside the range 0 to 9 checked at the end, so this value
         ' is stored but never flagged.
-        resu(index_calcul).crit(21) = ovalisation_theo
+        resu(index_calcul).crit(enum_crit_non_circ.S_V_annul) = ovalisation_theo
 
         '--------------------------------------------------------------------------------------------------------------------------
         'TUBAGE CRITIQUE
@@ -356,15 +356,15 @@ Module mod_var_sub_glob
             anneau = dim_deb_plis_rad / young_50 * (1 - (poisson ^ 2))
             ' The factored pressure is compared with the short-term critical pressure pcrl /
             ' gammaME, and a ratio above 1 is flagged.
-            resu(index_calcul).crit(3) = t / pcr
-            resu(index_calcul).crit(2) = dim_deb_plis_rad / (res_lt / gammaM)
+            resu(index_calcul).crit(enum_crit_non_circ.Flambement_pur) = t / pcr
+            resu(index_calcul).crit(enum_crit_non_circ.e_wu_sus_gwe1) = dim_deb_plis_rad / (res_lt / gammaM)
 
 
             'ALLONGEMENT
 
             If mat_renf = "VERRE" OrElse mat_renf = "PRV" Then
                 'CALCUL DE L'ALLONGEMENT A LONG TERME
-                resu(index_calcul).crit(4) = anneau / (eps_lt_veri / gammaMeps)
+                resu(index_calcul).crit(enum_crit_non_circ.res_t_gwe1) = anneau / (eps_lt_veri / gammaMeps)
             End If
 
             '--------------------------------------------------------------------------------------------------------------------------
@@ -418,7 +418,7 @@ Module mod_var_sub_glob
 
             ' crit(5) uses pwe, not the factored pressure t, and is taken at the starting lambda
             ' before the loop below changes it.
-            resu(index_calcul).crit(5) = pwe / pcrllambda
+            resu(index_calcul).crit(enum_crit_non_circ.delta_d_sus_gwe1) = pwe / pcrllambda
 
             ' Raises lambda in steps of 1 % of its starting value until the critical pressure
             ' reaches the factored pressure t. compteur_lambda is ByRef and not reset here, so the
@@ -443,11 +443,11 @@ Module mod_var_sub_glob
             ' rigidite_annu_veri is reused here to hold a stress, anneau × E / (1 − ν²), compared
             ' below with the factored long-term strength.
             rigidite_annu_veri = anneau * young_50 / (1 - (poisson ^ 2))
-            resu(index_calcul).crit(2) = rigidite_annu_veri / (res_lt / gammaM)
+            resu(index_calcul).crit(enum_crit_non_circ.e_wu_sus_gwe1) = rigidite_annu_veri / (res_lt / gammaM)
 
             If mat_renf = "VERRE" OrElse mat_renf = "PRV" Then
                 'CALCUL DE L'ALLONGEMENT A LONG TERME
-                resu(index_calcul).crit(4) = anneau / (eps_lt_veri / gammaMeps)
+                resu(index_calcul).crit(enum_crit_non_circ.res_t_gwe1) = anneau / (eps_lt_veri / gammaMeps)
             End If
 
             'CRITERES DE DECOLLEMENT DES PIEDROITS
