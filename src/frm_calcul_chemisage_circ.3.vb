@@ -545,14 +545,14 @@ Partial Public Class frm_calcul_chemisage_circ
             ' Coefficients de terzaghi
             Dim khi_singulier, msy_singulier, epaisseur_conduite As Double
 
-            ' Efforts normaux suivant la pression du sol, les charges permanentes et les charges d'exploitation
-            Dim nc_sol, nc_permanentes, nc_exploitation As Double
+            ' Efforts normaux suivant la pression du sol, les charges roulantes et les charges d'exploitation permanentes
+            Dim nc_pr, nc_per, nc_pep As Double
 
             ' Calcul pour Terzaghi classique
             If dimension_ext_non_auto = False Then
-                nc_sol = 1.4 * (0.8 - 1.1 * k2_sol) * lambda * pr / Esol
-                nc_permanentes = 1.46 * per / (k_mu * Esol)
-                nc_exploitation = 1.46 * pep / (k_mu * Esol)
+                nc_pr = 1.4 * (0.8 - 1.1 * k2_sol) * lambda * pr / Esol
+                nc_per = 1.46 * per / (k_mu * Esol)
+                nc_pep = 1.46 * pep / (k_mu * Esol)
 
                 ' Calcul pour Terzaghi singulier
             Else
@@ -560,23 +560,23 @@ Partial Public Class frm_calcul_chemisage_circ
                 msy_singulier = 4 * (1 - (poisson_sol ^ 2)) / (3 - 2 * poisson_sol)
                 ' Wall thickness of the host pipe. Diameters of 700 and 600 give 50.
                 epaisseur_conduite = (diam_conduite_ext - diam_conduite_int) / 2
-                nc_sol = khi_singulier * diam_conduite_ext / diam_conduite_int * (1 - 2 * epaisseur_conduite / diam_conduite_int - (1 + epaisseur_conduite / diam_conduite_int) * k2_sol) * lambda * pr / Esol
-                nc_permanentes = msy_singulier * (1 - 2 * epaisseur_conduite / diam_conduite_int) * diam_conduite_ext / diam_conduite_int * per / (k_mu * Esol)
-                nc_exploitation = msy_singulier * (1 - 2 * epaisseur_conduite / diam_conduite_int) * diam_conduite_ext / diam_conduite_int * pep / (k_mu * Esol)
+                nc_pr = khi_singulier * diam_conduite_ext / diam_conduite_int * (1 - 2 * epaisseur_conduite / diam_conduite_int - (1 + epaisseur_conduite / diam_conduite_int) * k2_sol) * lambda * pr / Esol
+                nc_per = msy_singulier * (1 - 2 * epaisseur_conduite / diam_conduite_int) * diam_conduite_ext / diam_conduite_int * per / (k_mu * Esol)
+                nc_pep = msy_singulier * (1 - 2 * epaisseur_conduite / diam_conduite_int) * diam_conduite_ext / diam_conduite_int * pep / (k_mu * Esol)
 
             End If
 
             ' Stored as a percentage for display. This criterion is not part of the pass/fail
             ' tests.
-            resu(index_calcul).crit(10) = nc_permanentes * 100
+            resu(index_calcul).crit(10) = nc_per * 100
 
             ' Effort normal total
             Dim nc_tot As Double
-            nc_tot = nc_sol + nc_permanentes + nc_exploitation
+            nc_tot = nc_pr + nc_per + nc_pep
 
             ' Effort normal exploitation
             Dim nc_pep_et_nc_pr As Double
-            nc_pep_et_nc_pr = nc_sol + nc_exploitation
+            nc_pep_et_nc_pr = nc_pr + nc_pep
 
             resu(index_calcul).crit(9) = (ovalisation + nc_pep_et_nc_pr) * 100
 
@@ -606,33 +606,33 @@ Partial Public Class frm_calcul_chemisage_circ
             Dim cnc_pcmp As Double
             cnc_pcmp = (1 - poisson_sol) * (3 - 2 * poisson_sol) / (12 * (3 - 4 * poisson_sol))
 
-            Dim cn_pep As Double
-            cn_pep = (3 - 4 * poisson_sol) / (5 - 6 * poisson_sol)
+            Dim cn_pr As Double
+            cn_pr = (3 - 4 * poisson_sol) / (5 - 6 * poisson_sol)
 
-            Dim cn_pr_pwe As Double
-            cn_pr_pwe = 2 * (1 - poisson_sol) / (3 - 4 * poisson_sol)
+            Dim cn_per_pep As Double
+            cn_per_pep = 2 * (1 - poisson_sol) / (3 - 4 * poisson_sol)
 
             ' Efforts
             ' Calcul de nc_pr
-            Dim rigid_radial_self_weight_8bca, eta_8bca, nc_pr_per_pep, nc_exploitation_tot_singulier, nc_exploitation As Double
+            Dim rigid_radial_8bca, eta_8bca, nc_pr, nc_per, nc_pep As Double
             ' The first pass uses the long-term modulus for the strain criteria. The same
             ' variables are reused for the short-term pass further down, so crit(10) and crit(9)
             ' must be stored before they are overwritten.
-            rigid_radial_self_weight_8bca = young_50 * ((epaisseur_produit) ^ 3) / 12 / ((2 * rc) ^ 3) / (1 - poisson ^ 2)
-            eta_8bca = Esol / (8 * rigid_radial_self_weight_8bca * (1 - poisson_sol ^ 2))
-            nc_pr_per_pep = cn_pep / (48 * rigid_radial_self_weight_8bca) * (1 - k2_sol) * pr / (1 + cmc_pcmp * eta_8bca)
+            rigid_radial_8bca = young_50 * ((epaisseur_produit) ^ 3) / 12 / ((2 * rc) ^ 3) / (1 - poisson ^ 2)
+            eta_8bca = Esol / (8 * rigid_radial_8bca * (1 - poisson_sol ^ 2))
+            nc_pr = cn_pr / (48 * rigid_radial_8bca) * (1 - k2_sol) * pr / (1 + cmc_pcmp * eta_8bca)
 
-            nc_exploitation_tot_singulier = cn_pr_pwe / (48 * rigid_radial_self_weight_8bca) * per / (1 + k_mu * cnc_pcmp * eta_8bca)
-            resu(index_calcul).crit(10) = nc_exploitation_tot_singulier * 100
+            nc_per = cn_per_pep / (48 * rigid_radial_8bca) * per / (1 + k_mu * cnc_pcmp * eta_8bca)
+            resu(index_calcul).crit(10) = nc_per * 100
 
-            nc_exploitation = cn_pr_pwe / (48 * rigid_radial_self_weight_8bca) * pep / (1 + k_mu * cnc_pcmp * eta_8bca)
+            nc_pep = cn_per_pep / (48 * rigid_radial_8bca) * pep / (1 + k_mu * cnc_pcmp * eta_8bca)
 
             ' On utilise que des moyennes pour les charges, ce qui limite largement l'effort normal total
             Dim nc_tot2 As Double
-            nc_tot2 = nc_pr_per_pep + nc_exploitation_tot_singulier + nc_exploitation
+            nc_tot2 = nc_pr + nc_per + nc_pep
 
             Dim nc_pep_et_nc_pr As Double
-            nc_pep_et_nc_pr = nc_pr_per_pep + nc_exploitation
+            nc_pep_et_nc_pr = nc_pr + nc_pep
 
             resu(index_calcul).crit(9) = (ovalisation + nc_pep_et_nc_pr) * 100
 
@@ -653,10 +653,10 @@ Partial Public Class frm_calcul_chemisage_circ
             ' the stress criterion crit(6).
             rigid_radial_8a = young_0 * ((epaisseur_produit) ^ 3) / 12 / ((2 * rc) ^ 3) / (1 - poisson ^ 2)
             eta_8a = Esol / (8 * rigid_radial_8a * (1 - poisson_sol ^ 2))
-            nc_pr_per_pep = (cn_pep / (48 * rigid_radial_8a)) * (1 - k2_sol) * pr / (1 + cmc_pcmp * eta_8a)
-            nc_exploitation_tot_singulier = (cn_pr_pwe / (48 * rigid_radial_8a)) * per / (1 + (k_mu * cnc_pcmp) * eta_8a)
-            nc_exploitation = (cn_pr_pwe / (48 * rigid_radial_8a)) * pep / (1 + (k_mu * cnc_pcmp) * eta_8a)
-            nc_tot2 = nc_pr_per_pep + nc_exploitation_tot_singulier + nc_exploitation
+            nc_pr = (cn_pr / (48 * rigid_radial_8a)) * (1 - k2_sol) * pr / (1 + cmc_pcmp * eta_8a)
+            nc_per = (cn_per_pep / (48 * rigid_radial_8a)) * per / (1 + (k_mu * cnc_pcmp) * eta_8a)
+            nc_pep = (cn_per_pep / (48 * rigid_radial_8a)) * pep / (1 + (k_mu * cnc_pcmp) * eta_8a)
+            nc_tot2 = nc_pr + nc_per + nc_pep
             tc = 3 * nc_tot2 / (1 - 2 * nc_tot2) * epaisseur_produit / (2 * rc)
 
             Nsig_c_0 = gammaG * young_0 / (1 - poisson ^ 2) * tc
@@ -667,7 +667,7 @@ Partial Public Class frm_calcul_chemisage_circ
             Dim ncr As Double
             ' Critical buckling pressure, using the long-term stiffness reduced by gammaME.
             ' crit(7) compares the factored total load against it.
-            ncr = 1.32 * (rigid_radial_self_weight_8bca / gammaME) ^ (1 / 3) * (Esol / (1 - poisson_sol ^ 2)) ^ (2 / 3)
+            ncr = 1.32 * (rigid_radial_8bca / gammaME) ^ (1 / 3) * (Esol / (1 - poisson_sol ^ 2)) ^ (2 / 3)
 
             ' On compare la déformation dans le temps par rapport à la déformation admissible à long terme du produit utilisé
             resu(index_calcul).crit(7) = (gammaG * (per + pep + pr) + qwe) / ncr
