@@ -23,7 +23,6 @@ Module mod_var_sub_glob
     ''' </summary>
     Public tab_voie(,) As Double = New Double(16, 191) {}
     Public alerte_donnee As Boolean = False
-    Public TestDecimal As String
     ''' <summary>
     ''' Set to "." or "," by lit_ressources from the current culture.
     ''' </summary>
@@ -249,7 +248,7 @@ Module mod_var_sub_glob
                 ByVal critique As Boolean, ByVal geometrie As String,
                 ByVal gammaGwe As Double, ByVal gammaM As Double, ByVal gammaME As Double, ByVal gammaMeps As Double)
 
-        Dim nbv As Integer
+        Dim i As Integer
         Dim ovalisation_theo, gap_theo As Double
         Dim rigidite_annu_veri, eps_lt_veri As Double
         Dim rayon_moyen_courbure_piedroits As Double
@@ -259,10 +258,10 @@ Module mod_var_sub_glob
         ' Clears every criterion of the current calculation so values from an earlier run cannot
         ' remain in entries this run does not write, such as crit(4) for a reinforcement other
         ' than VERRE or PRV. Requires lit_ressources to have sized crit and pb.
-        For nbv = 0 To resu(index_calcul).crit.GetUpperBound(0)
-            resu(index_calcul).crit(nbv) = 0
-            resu(index_calcul).pb(nbv) = False
-        Next nbv
+        For i = 0 To resu(index_calcul).crit.GetUpperBound(0)
+            resu(index_calcul).crit(i) = 0
+            resu(index_calcul).pb(i) = False
+        Next i
         ' valide is set True here and never cleared in this Sub.
         resu(index_calcul).valide = True
 
@@ -340,15 +339,15 @@ Module mod_var_sub_glob
 
 
             'CALCUL DE LA PRESSION RADIALE
-            Dim pnf_naf As Double
+            Dim pression_radiale As Double
             ' The denominator is 0 when t / pcrl reaches √2 and negative beyond, which makes
             ' crit(2) negative. The final check flags negative criteria as well as those above 1.
-            pnf_naf = 0.5 * t / pcrl * rigidite_annu_veri / (1 - 0.5 * (t / pcrl) ^ 2)
+            pression_radiale = 0.5 * t / pcrl * rigidite_annu_veri / (1 - 0.5 * (t / pcrl) ^ 2)
 
 
             'CALCUL DU DPR
             Dim dim_deb_plis_rad As Double
-            dim_deb_plis_rad = 6 * pnf_naf / (epaisseur_produit ^ 2)
+            dim_deb_plis_rad = 6 * pression_radiale / (epaisseur_produit ^ 2)
 
 
             'CALCUL DU TAUX DE TRAVAIL A LONG TERME
@@ -1707,8 +1706,7 @@ Module mod_var_sub_glob
 
         ' Detects the culture's decimal separator: "0.5" only converts to 0.5 when '.' is the
         ' decimal separator.
-        TestDecimal = "0.5"
-        If IsNumeric(TestDecimal) AndAlso CDbl(TestDecimal) = 0.5 Then
+        If IsNumeric("0.5") AndAlso CDbl("0.5") = 0.5 Then
             SeparateurDecimal = "."
         Else
             SeparateurDecimal = ","
@@ -1819,17 +1817,17 @@ Module mod_var_sub_glob
     Public Sub ecrit_ressources()
         Dim ligne As String
         Dim k As Integer
-        Dim lecteur_fichier As IO.StreamWriter
+        Dim ecriture_fichier As IO.StreamWriter
 
         For k = 0 To base_noms_familles_produits.Count - 1
             ' Each product file is overwritten in full. The first line is rebuilt from the
             ' in-memory headers, so edits to a file's header line do not survive a save.
-            lecteur_fichier = New IO.StreamWriter(base_noms_familles_produits.Item(k) & ".csv")
+            ecriture_fichier = New IO.StreamWriter(base_noms_familles_produits.Item(k) & ".csv")
             ligne = base_caracteristiques_produits(k)(0)
             For j As Integer = 1 To base_caracteristiques_produits(k).Count - 1
                 ligne &= ";" & base_caracteristiques_produits(k)(j)
             Next j
-            lecteur_fichier.WriteLine(ligne)
+            ecriture_fichier.WriteLine(ligne)
             For i As Integer = 0 To base_produits(k).Count - 1
                 ' Fields are joined with ';', the separator lit_ressources splits on, so no field
                 ' may contain ';'.
@@ -1837,9 +1835,9 @@ Module mod_var_sub_glob
                 For j As Integer = 1 To base_produits(k)(i).Count - 1
                     ligne &= ";" & base_produits(k)(i)(j)
                 Next j
-                lecteur_fichier.WriteLine(ligne)
+                ecriture_fichier.WriteLine(ligne)
             Next i
-            lecteur_fichier.Close()
+            ecriture_fichier.Close()
         Next k
 
     End Sub
