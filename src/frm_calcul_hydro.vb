@@ -500,19 +500,19 @@ Public Class frm_calcul_hydro
 
     Function parametres_hydro(ByVal diametre As Double, ByVal Taux_Remplissage As Double) As Double()
 
-        Dim vol_m3_ml, Vol_hauteur, theta, Sh, Ph As Double
+        Dim hauteur_eau, hauteur_eau_axe, theta, Sh, Ph As Double
 
 
-        ' vol_m3_ml is the water depth in mm, not a volume: 30 % of 400 mm gives 120 mm.
-        vol_m3_ml = ((Taux_Remplissage / 100) * diametre)
+        ' Water depth in mm: 30 % of 400 mm gives 120 mm.
+        hauteur_eau = ((Taux_Remplissage / 100) * diametre)
         ' Depth measured from the pipe axis, so it is negative below half full and 0 at exactly 50
         ' %.
-        Vol_hauteur = (vol_m3_ml) - (diametre / 2)
+        hauteur_eau_axe = (hauteur_eau) - (diametre / 2)
         ' theta is the central angle of the dry part of the circle. It is 0 at 100 %, pi at 50 %,
         ' and tends to 2·pi as the fill tends to 0. A fill above 100 % puts the Acos argument
         ' above 1 and gives NaN. A diameter of 0 gives 0/0, also NaN, and that NaN then runs
         ' through every result.
-        theta = 2 * Math.Acos((2 * Vol_hauteur) / diametre)
+        theta = 2 * Math.Acos((2 * hauteur_eau_axe) / diametre)
 
         ' Wet area of the circular segment in m², with the diameter turned from mm into m. Full
         ' pipe: theta = 0 gives pi·D²/4; at 50 % it is half of that.
@@ -542,13 +542,12 @@ Public Class frm_calcul_hydro
                                   ByVal diametre As Double, _
                                   ByVal Taux_Remplissage As Double) As Double
 
-        ' Index 1 of parametres_hydro is the hydraulic radius in m, so sh here holds Rh, not the
-        ' wet area.
-        Dim sh As Double = parametres_hydro(diametre, Taux_Remplissage)(1)
+        ' Index 1 of parametres_hydro is the hydraulic radius in m.
+        Dim Rh As Double = parametres_hydro(diametre, Taux_Remplissage)(1)
 
         ' V = Ks·Rh^(2/3)·sqrt(I), with the slope turned from % into m/m. Example: Ks = 70, Rh =
         ' 0.25 m and 1 % give 70 × 0.397 × 0.1, about 2.78 m/s.
-        Return Ks * sh ^ (2 / 3) * (pente / 100) ^ 0.5
+        Return Ks * Rh ^ (2 / 3) * (pente / 100) ^ 0.5
 
     End Function
     ''' <summary>
@@ -653,15 +652,15 @@ Public Class frm_calcul_hydro
                                     ByVal visc As Double) As Double
 
         Dim g As Double = 9.81
-        ' Index 1 of parametres_hydro is the hydraulic radius in m, so sh here holds Rh.
-        Dim sh As Double = parametres_hydro(diametre, Taux_Remplissage)(1)
+        ' Index 1 of parametres_hydro is the hydraulic radius in m.
+        Dim Rh As Double = parametres_hydro(diametre, Taux_Remplissage)(1)
 
         ' Colebrook-White solved directly for velocity with the hydraulic diameter 4·Rh. Here
         ' 14.84 is 3.71 × 4, K/1000 turns mm into m, and visc/10^6 gives m²/s. Example: Rh = 0.25
         ' m, slope 1 %, K = 1 mm and visc 1.12 give about 3.15 m/s. A slope of 0 gives 0 ×
         ' infinity, so NaN, where Manning gives 0.
-        Return -2 * Math.Sqrt(2 * g * 4 * sh * pente / 100) * _
-        Math.Log10(K / 1000 / (14.84 * sh) + 2.51 * visc / 10 ^ 6 / (4 * sh * Math.Sqrt(2 * g * 4 * sh * pente / 100)))
+        Return -2 * Math.Sqrt(2 * g * 4 * Rh * pente / 100) * _
+        Math.Log10(K / 1000 / (14.84 * Rh) + 2.51 * visc / 10 ^ 6 / (4 * Rh * Math.Sqrt(2 * g * 4 * Rh * pente / 100)))
 
     End Function
 
