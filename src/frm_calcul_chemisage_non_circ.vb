@@ -224,13 +224,13 @@ Public Class frm_calcul_chemisage_non_circ
         '' DEFINITION DES VARIABLES PROPRES A LA ROUTINE DE CALCUL DES ETATS LIMITES
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-        Dim pb_rencontre, arret_incorrecte As Boolean
-        Dim lambda As Integer
-        pb_rencontre = False
-        ' arret_incorrecte starts True and lambda at 0 so that, unless the calculation reports
-        ' otherwise, the run is read as a normal stop.
-        arret_incorrecte = True
-        lambda = 0
+        Dim decollement, convergence_decollement As Boolean
+        Dim compteur_lambda As Integer
+        decollement = False
+        ' convergence_decollement starts True and compteur_lambda at 0 so that, unless the
+        ' calculation reports otherwise, the run is read as a normal stop.
+        convergence_decollement = True
+        compteur_lambda = 0
 
         ' Every field is reset to the ok colour first, because the checks below only ever set the
         ' problem colour.
@@ -277,13 +277,14 @@ Public Class frm_calcul_chemisage_non_circ
             If txt_renfort.Text = "VERRE" Then If IsNumeric(txt_eps_lt.Text) = False Then Exit Sub
             P_nappe = calcul_pression_nappe(chk_nappe.Checked, nud_hauteur_nappe.Value, nud_hauteur.Value)
 
-            calcul_etat_non_circ(txt_res_lt.Text, txt_renfort.Text, txt_eps_lt.Text, txt_E50.Text, txt_coef_poisson.Text, nud_rayon_courbure_piedroits.Value, nud_rayon_voute.Value, nud_rayon_radier_piedroit.Value, nud_epaisseur_produit.Value, nud_perimetre.Value, nud_hauteur_piedroits.Value, nud_fleche_admissible.Value, libre(index_calcul).gap, P_nappe, pb_rencontre, arret_incorrecte, lambda, rb_critique.Checked, txt_geom.Text, gammaGwe, gammaM, gammaME, gammaMeps)
+            calcul_etat_non_circ(txt_res_lt.Text, txt_renfort.Text, txt_eps_lt.Text, txt_E50.Text, txt_coef_poisson.Text, nud_rayon_courbure_piedroits.Value, nud_rayon_voute.Value, nud_rayon_radier_piedroit.Value, nud_epaisseur_produit.Value, nud_perimetre.Value, nud_hauteur_piedroits.Value, nud_fleche_admissible.Value, libre(index_calcul).gap, P_nappe, decollement, convergence_decollement, compteur_lambda, rb_critique.Checked, txt_geom.Text, gammaGwe, gammaM, gammaME, gammaMeps)
 
-            ' pb_rencontre, arret_incorrecte and lambda are read back after the call. A lambda of
-            ' 0 in the failing case means excessive separation, not an ordinary failure.
-            If arret_incorrecte = False Or pb_rencontre = True Then
+            ' decollement, convergence_decollement and compteur_lambda are read back after the call.
+            ' A compteur_lambda of 0 in the failing case means excessive separation, not an
+            ' ordinary failure.
+            If convergence_decollement = False Or decollement = True Then
 
-                If lambda = 0 Then
+                If compteur_lambda = 0 Then
                     grp_resultat.Width = 428
                     lbl_resultat.Font = resultat_petite_taille
                     lbl_resultat.ForeColor = color_text_pb
@@ -299,7 +300,7 @@ Public Class frm_calcul_chemisage_non_circ
                 ' Reaching compteur_lambda_max counts as failure even when the run ended normally.
                 ' Below it, any criterion flagged in resu(index_calcul).pb still turns the result
                 ' to failure.
-                If lambda >= compteur_lambda_max Then
+                If compteur_lambda >= compteur_lambda_max Then
                     grp_resultat.Width = 237
                     lbl_resultat.Font = resultat_grande_taille
                     lbl_resultat.ForeColor = color_text_ko

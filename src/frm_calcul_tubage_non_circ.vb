@@ -319,9 +319,9 @@ Public Class frm_calcul_tubage_non_circ
     nud_rayon_courbure_piedroits.ValueChanged, nud_rayon_radier_piedroit.ValueChanged, nud_rayon_voute.ValueChanged, nud_hauteur_piedroits.ValueChanged, _
     nud_perimetre.ValueChanged, nud_largeur.ValueChanged, nud_hauteur.ValueChanged, nud_hauteur_nappe.ValueChanged, nud_fleche_admissible.ValueChanged, txt_eps_lt.TextChanged, _
     txt_res_lt.TextChanged, chk_nappe.CheckedChanged, txt_coef_poisson.TextChanged, txt_E50.TextChanged, txt_materiau.TextChanged
-        Dim pb As Boolean = False 'Problème récupéré par le module de calcul
-        Dim retour As Boolean = True 'fonctionnement correct (ie pas de boucle infinie)
-        Dim cptNR As Integer = 0 'compteur de la boucle de calcul de l' état
+        Dim decollement As Boolean = False 'Problème récupéré par le module de calcul
+        Dim convergence_decollement As Boolean = True 'fonctionnement correct (ie pas de boucle infinie)
+        Dim compteur_lambda As Integer = 0 'compteur de la boucle de calcul de l' état
 
         'Test ici si tout les champs sont OK
         nud_epaisseur_produit.BackColor = color_fond_ok
@@ -394,13 +394,13 @@ Public Class frm_calcul_tubage_non_circ
                     nud_perimetre.Value, nud_hauteur_piedroits.Value, nud_fleche_admissible.Value, _
                     libre(index_calcul).gap, _
                     P_nappe, _
-                    pb, retour, cptNR, rb_critique.Checked, txt_geom.Text, gammaGwe, gammaM, gammaME, gammaMeps) '(fleche) pour le non circulaire avec coulis
+                    decollement, convergence_decollement, compteur_lambda, rb_critique.Checked, txt_geom.Text, gammaGwe, gammaM, gammaME, gammaMeps) '(fleche) pour le non circulaire avec coulis
 
-                If Not retour Or pb Then
+                If Not convergence_decollement Or decollement Then
                     ' A failure with no iteration done is reported as an excessive gap, which the
                     ' user can act on through the flèche. A failure after iterations is reported
                     ' as unsuitable.
-                    If cptNR = 0 Then
+                    If compteur_lambda = 0 Then
                         grp_resultat.Width = 428
                         lbl_resultat.Font = resultat_petite_taille
                         lbl_resultat.ForeColor = color_text_pb
@@ -413,7 +413,7 @@ Public Class frm_calcul_tubage_non_circ
                     End If
                 Else
                     'Cas ok, affichage résultat
-                    If cptNR >= compteur_lambda_max Then 'Test atteinte des erreurs limites pour le calcul état 2
+                    If compteur_lambda >= compteur_lambda_max Then 'Test atteinte des erreurs limites pour le calcul état 2
                         grp_resultat.Width = 237
                         lbl_resultat.Font = resultat_grande_taille
                         lbl_resultat.ForeColor = color_text_ko
