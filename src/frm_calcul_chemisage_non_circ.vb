@@ -160,8 +160,8 @@ Public Class frm_calcul_chemisage_non_circ
             ' The admissible flèche is capped at 5 % of the pied-droit length and defaults to 2 %;
             ' 1100 mm gives a maximum of 55 and a value of 22. Maximum is set before Value so the
             ' assignment stays in range. A zero length gives 0, which is then flagged as invalid.
-            nud_fleche_admissible.Maximum = 5 / 100 * CType(nud_hauteur_piedroits.Value, Double)
-            nud_fleche_admissible.Value = 2 / 100 * CType(nud_hauteur_piedroits.Value, Double)
+            nud_fleche_admissible.Maximum = 5 / 100 * nud_hauteur_piedroits.Value
+            nud_fleche_admissible.Value = 2 / 100 * nud_hauteur_piedroits.Value
         End If
     End Sub
     Protected Friend Sub recupere_donnees_produit()
@@ -406,7 +406,7 @@ Public Class frm_calcul_chemisage_non_circ
         ' The flèche Maximum is set from the restored pied-droit length before the value is
         ' assigned. A NumericUpDown throws if Value is set above Maximum, and
         ' maj_fleche_admissible skips this step while a data set is being read.
-        nud_fleche_admissible.Maximum = 5 / 100 * CType(nud_hauteur_piedroits.Value, Double)
+        nud_fleche_admissible.Maximum = 5 / 100 * nud_hauteur_piedroits.Value
         nud_fleche_admissible.Value = tab_data(nb) : nb += 1
         chk_nappe.Checked = tab_data(nb) : nb += 1
         chk_niveau_tn.Checked = tab_data(nb) : nb += 1

@@ -244,8 +244,8 @@ Public Class frm_calcul_tubage_non_circ
             ' Example: 1000 mm gives a maximum of 50 and a value of 20. The maximum is set first
             ' so the value always fits. During a reload both lines are skipped so the saved flèche
             ' is kept.
-            nud_fleche_admissible.Maximum = 0.05 * Convert.ToDouble(nud_hauteur_piedroits.Value)
-            nud_fleche_admissible.Value = 0.02 * Convert.ToDouble(nud_hauteur_piedroits.Value)
+            nud_fleche_admissible.Maximum = 0.05 * nud_hauteur_piedroits.Value
+            nud_fleche_admissible.Value = 0.02 * nud_hauteur_piedroits.Value
         End If
     End Sub
 
@@ -567,7 +567,7 @@ Public Class frm_calcul_tubage_non_circ
         ' The maximum must be set here because maj_fleche_admissible does nothing while
         ' lecture_jdd_en_cours is set. It must come before the value is assigned, since a
         ' NumericUpDown rejects a value above its maximum.
-        nud_fleche_admissible.Maximum = 0.05 * Convert.ToDouble(nud_hauteur_piedroits.Value)
+        nud_fleche_admissible.Maximum = 0.05 * nud_hauteur_piedroits.Value
         index = index + 1
         nud_fleche_admissible.Value = tab_data(index)
 
