@@ -409,7 +409,7 @@ Partial Public Class frm_calcul_chemisage_circ
         ' Procédure de calcul du chemisage circulaire
         ' Le cas des 3 états est envisagé
 
-        Dim a, b, huc, uc, rc, thc, ryh, ryv, rx As Double
+        Dim a, huc, uc, rc, thc, ryh, ryv, rx As Double
 
         ' Initialisation des résultats à 0, et à false en cas de prise en compte d'un renfort
         Dim i As Integer

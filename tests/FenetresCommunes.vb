@@ -13,7 +13,6 @@ Public Class FenetresCommunes
 
     <Fact>
     Public Sub Charges_roulantes_ferroviaires_refusent_une_autre_charge_negative_et_gardent_le_nombre_de_voies_saisi()
-        Dim nombres_proposes As New List(Of String)
         Ecran.Executer(
             Sub()
                 Dim m = CType(Modules.Nouveau(1), ZensaRio.frm_calcul_tubage_circ)
