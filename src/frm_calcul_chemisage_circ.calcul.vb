@@ -3,20 +3,6 @@ Imports System.Math
 Partial Public Class frm_calcul_chemisage_circ
     Inherits frm_menus
 
-    ''''''''''''''''''
-    'Variables locales
-    ''''''''''''''''''
-
-    ' Caractéristiques du produit
-
-    ' Charges transmises par la nappe d'eau et le sol
-
-    ' Coefficients partiels de sécurité
-
-    ' Contrôles du formulaire
-
-
-
     '''''''''''''''''''''''''''
     'Sousprogrammes spécifiques
     '''''''''''''''''''''''''''

@@ -3,9 +3,6 @@ Partial Public Class frm_calcul_tubage_circ
 ' Calcul des pressions sol, nappe et roulement et calcul de l'état
     '---------------------------------------------------------------
 
-    ' VARIABLES
-
-
     Private Sub maj_remblai_autoroutier()
 
         ' Changes made while the form is hidden do not trigger a calculation.

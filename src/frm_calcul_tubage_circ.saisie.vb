@@ -7,10 +7,6 @@ Partial Public Class frm_calcul_tubage_circ
 
 #Region "Form"
 
-#Region "déclaration des variables"
-
-#End Region
-
     Private Sub chargement_forme_tubage_circ(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         mnu_calcul_tub_circ.Visible = False
