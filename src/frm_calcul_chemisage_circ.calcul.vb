@@ -395,7 +395,7 @@ Partial Public Class frm_calcul_chemisage_circ
         ' Procédure de calcul du chemisage circulaire
         ' Le cas des 3 états est envisagé
 
-        Dim a, huc, uc, rc, thc, ryh, ryv, rx As Double
+        Dim ks1, kzeta_gap, kzeta_ov, rc, krbar, fs, kE, pis1 As Double
 
         ' Initialisation des résultats à 0, et à false en cas de prise en compte d'un renfort
         Dim i As Integer
@@ -438,11 +438,11 @@ Partial Public Class frm_calcul_chemisage_circ
         resu(index_calcul).crit(20) = (young_0 * ((epaisseur_produit) ^ 3) / 12) / ((2 * rc) ^ 3) / (1 - (poisson ^ 2))
 
         ' Reduced gap and ovalisation factors. With gap 0.005, ovalisation 0.02 and rc/e = 29.5,
-        ' huc ≈ 2.93 * 0.005 * 58 ≈ 0.85, uc ≈ 0.514 * 0.02 * 3.87 ≈ 0.040, and ryh ≈ 0.849/1.303
-        ' ≈ 0.65.
-        huc = 2.93 * gap * ((rc / epaisseur_produit) ^ 1.2)
-        uc = 0.514 * ovalisation * ((rc / epaisseur_produit) ^ 0.4)
-        ryh = (1 - 4 * uc + 4.9 * uc ^ 2) / (1 + 0.38 * huc - 0.6 * uc * huc)
+        ' kzeta_gap ≈ 2.93 * 0.005 * 58 ≈ 0.85, kzeta_ov ≈ 0.514 * 0.02 * 3.87 ≈ 0.040, and
+        ' fs ≈ 0.849/1.303 ≈ 0.65.
+        kzeta_gap = 2.93 * gap * ((rc / epaisseur_produit) ^ 1.2)
+        kzeta_ov = 0.514 * ovalisation * ((rc / epaisseur_produit) ^ 0.4)
+        fs = (1 - 4 * kzeta_ov + 4.9 * kzeta_ov ^ 2) / (1 + 0.38 * kzeta_gap - 0.6 * kzeta_ov * kzeta_gap)
 
         ' The angle is entered in degrees and converted to radians. For example, 20° with rc/e =
         ' 29.5 gives 0.447 * 0.349 * 3.87 ≈ 0.60, which is under the 0.7 limit the caller
@@ -450,42 +450,42 @@ Partial Public Class frm_calcul_chemisage_circ
         psy_reduit = 0.447 * angle * PI / 180 * (rc / epaisseur_produit) ^ 0.4
 
         If h_intrusion <> 0 AndAlso angle * PI / 180 <> 0 Then
-            ' rx is floored at 0, so a shallow intrusion can never raise thc above its
+            ' pis1 is floored at 0, so a shallow intrusion can never raise krbar above its
             ' no-intrusion value.
-            rx = Max(0, 0.447 * (h_intrusion / rc - (angle * PI / 180) ^ 2 / 2) * (rc / epaisseur_produit) ^ 0.4)
+            pis1 = Max(0, 0.447 * (h_intrusion / rc - (angle * PI / 180) ^ 2 / 2) * (rc / epaisseur_produit) ^ 0.4)
 
-            ' thc falls linearly from 1.26 - 1.443*0.18 ≈ 1.00 at 0.18 to 1.26 - 1.443*0.7 ≈ 0.25
-            ' at 0.7. This joins the thc = 1 used below 0.18 without a jump.
+            ' krbar falls linearly from 1.26 - 1.443*0.18 ≈ 1.00 at 0.18 to 1.26 - 1.443*0.7 ≈
+            ' 0.25 at 0.7. This joins the krbar = 1 used below 0.18 without a jump.
             If (psy_reduit >= 0.18 And psy_reduit <= 0.7) Then
-                a = -1.443 * psy_reduit + 1.26
-                thc = a * (1 - 3.9 * rx)
+                ks1 = -1.443 * psy_reduit + 1.26
+                krbar = ks1 * (1 - 3.9 * pis1)
             End If
 
             If psy_reduit < 0.18 Then
-                thc = 1 - 3.9 * rx
+                krbar = 1 - 3.9 * pis1
             End If
         Else
 
             If angle * PI / 180 <> 0 Then
                 If (psy_reduit >= 0.18 And psy_reduit <= 0.7) Then
-                    thc = -1.443 * psy_reduit + 1.26
+                    krbar = -1.443 * psy_reduit + 1.26
                 End If
 
                 If psy_reduit < 0.18 Then
-                    thc = 1
+                    krbar = 1
                 End If
             Else
-                thc = 1
+                krbar = 1
             End If
 
         End If
-        ryv = 0.218 * ryh * thc * young_50 / (1 - poisson ^ 2) * (epaisseur_produit / rc) ^ 2.2
+        kE = 0.218 * fs * krbar * young_50 / (1 - poisson ^ 2) * (epaisseur_produit / rc) ^ 2.2
 
 
         ' Caractéristiques des matériaux
         Dim rigidite_anneau_8 As Double
-        ' Design ring stiffness: ryv reduced by the partial factor gammaME.
-        rigidite_anneau_8 = ryv / gammaME
+        ' Design ring stiffness: kE reduced by the partial factor gammaME.
+        rigidite_anneau_8 = kE / gammaME
 
         Dim qwe As Double
         qwe = gammaGwe * pwe
@@ -507,7 +507,7 @@ Partial Public Class frm_calcul_chemisage_circ
         rigidite_cylindrique_axisymetrique_9 = 0.1 * F * young_50 / (1 - poisson ^ 2) * epaisseur_produit ^ 3 / rc
 
         Dim nc_0 As Double
-        nc_0 = 0.5 * qwe / ryv * rigidite_cylindrique_axisymetrique_9 / (1 - 0.5 * (qwe / ryv) ^ 2)
+        nc_0 = 0.5 * qwe / kE * rigidite_cylindrique_axisymetrique_9 / (1 - 0.5 * (qwe / kE) ^ 2)
 
         ' Déformation radiale
         Dim ec_0 As Double
