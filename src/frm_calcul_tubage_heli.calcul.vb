@@ -43,7 +43,8 @@ Partial Public Class frm_calcul_tubage_heli
         Else
             fs = (1 - 4 * kzeta_ov + 4.9 * kzeta_ov ^ 2) / (1 + 0.38 * kzeta_gap - 0.6 * kzeta_ov * kzeta_gap)
         End If
-        ' kepsilonretr_diam_ext and gamma_coulis are set only here, and later read only when coulis is True.
+        ' kepsilonretr_diam_ext and gamma_coulis are set only here, and later read only when
+        ' coulis is True.
         If coulis = True Then
             Nx1 = 24 * S0
             px1 = Nx1 / gammaME
